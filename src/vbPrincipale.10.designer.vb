@@ -1,0 +1,52 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents listSUBMENU_04_01_SECT_03 As System.Windows.Forms.ListView
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents panelSUBMENU_04_02 As Panel_DblBuffered
+    Friend WithEvents tblSUBMENU_04_02 As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_02_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_02_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_01_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_01_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_MENU_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_03_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_02_SECT_03_01 As Label_DblBuffered
+    Friend WithEvents splitSUBMENU_04_01_02 As SplitContainer_DblBuffered
+    Friend WithEvents grbSUBMENU_04_01_SECT_01 As GroupBox_DblBuffered
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_03_COL7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tblSUBMENU_04_01_SECT_01 As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_03_VAL As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_02_VAL As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_01_VAL As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_01_01 As Label_DblBuffered
+    Friend WithEvents splitSUBMENU_04_01_03 As SplitContainer_DblBuffered
+    Friend WithEvents grbSUBMENU_04_01_SECT_04 As GroupBox_DblBuffered
+    Friend WithEvents listSUBMENU_04_01_SECT_04 As System.Windows.Forms.ListView
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_04_01_SECT_04_COL7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblSUBMENU_04_01_SECT_02_CMD_02 As Label_DblBuffered
+    Friend WithEvents filterSUBMENU_04_01_SECT_02_03 As System.Windows.Forms.TextBox
+    Friend WithEvents filterSUBMENU_04_01_SECT_02_01 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSUBMENU_04_01_SECT_02_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_02_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_02_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_04_01_SECT_02_04 As Label_DblBuffered
+    Friend WithEvents filterSUBMENU_04_01_SECT_02_02 As System.Windows.Forms.ComboBox
+    Friend WithEvents filterSUBMENU_04_01_SECT_02_04 As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSUBMENU_03_01_SECT_02_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_03_01_SECT_02_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_03_01_SECT_02_02 As Label_DblBuffered
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL1 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL2 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL3 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL4 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL5 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL6 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL7 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL8 As ColumnHeader
+    Friend WithEvents listSUBMENU_03_01_SECT_02_COL9 As ColumnHeader
+    Friend WithEvents varSUBMENU_03_01_SECT_03_04 As TextBox
+    Friend WithEvents lblSUBMENU_03_01_SECT_03_04 As Label_DblBuffered
+    Friend WithEvents varSUBMENU_03_01_SECT_03_07 As CheckBox
+    Friend WithEvents varSUBMENU_03_01_SECT_03_06 As CheckBox
+    Friend WithEvents varSUBMENU_03_01_SECT_03_05 As CheckBox
+    Friend WithEvents lblSUBMENU_03_01_SECT_02_09 As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_02_COMANDI As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_02_COMANDI_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_COMANDI_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_COMANDI_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_COMANDI_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_COMANDI_01 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_02_01 As Panel_DblBuffered
+    Friend WithEvents tblSUBMENU_02_MENU As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_02_MENU_01 As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_02_01 As TableLayoutPanel_DblBuffered
+    Friend WithEvents grbSUBMENU_02_01_SECT_02 As GroupBox_DblBuffered
+    Friend WithEvents varSUBMENU_02_01_SECT_02_07 As CheckBox
+    Friend WithEvents varSUBMENU_02_01_SECT_02_06 As CheckBox
+    Friend WithEvents varSUBMENU_02_01_SECT_02_05 As CheckBox
+    Friend WithEvents varSUBMENU_02_01_SECT_02_04 As CheckBox
+    Friend WithEvents varSUBMENU_02_01_SECT_02_03 As TextBox
+    Friend WithEvents lblSUBMENU_02_01_SECT_02_03 As Label_DblBuffered
+    Friend WithEvents varSUBMENU_02_01_SECT_02_02 As TextBox
+    Friend WithEvents lblSUBMENU_02_01_SECT_02_02 As Label_DblBuffered
+    Friend WithEvents varSUBMENU_02_01_SECT_02_01 As TextBox
+    Friend WithEvents lblSUBMENU_02_01_SECT_02_01 As Label_DblBuffered
+    Friend WithEvents grbSUBMENU_02_01_SECT_01 As GroupBox_DblBuffered
+    Friend WithEvents tblSUBMENU_02_01_SECT_01 As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_09 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_08 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_07 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_06 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_04 As Label_DblBuffered
+End Class

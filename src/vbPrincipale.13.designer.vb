@@ -1,0 +1,52 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_03 As Label_DblBuffered
+    Friend WithEvents listSUBMENU_02_01_SECT_01 As System.Windows.Forms.ListView
+    Friend WithEvents lblSUBMENU_02_01_SECT_01_02 As Label_DblBuffered
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listSUBMENU_02_01_SECT_01_COL9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents panelSUBMENU_EXP As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_EXP As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_IMP As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_IMP As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_XX_PININS As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CMD_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CMD_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CODE_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CODE_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CODE_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_REPORT As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_TITLE As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PININS_CODE_02 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_XX_PINFOR As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT2_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_TITLE As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT1_CMD As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PINFOR_INFO As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT2_INFO As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT2_TITLE As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT1_INFO As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINFOR_OPT1_TITLE As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PINFOR_CMD As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINFOR_CANC_CMD As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PININS_CMD As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINFOR_SUBTITLE As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_XX_PINSBL As Panel_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PINSBL_INFO As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINSBL_TITLE As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PINSBL_CMD As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINSBL_CMD_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_XX_PINSBL_CMD_01 As Label_DblBuffered
+    Friend WithEvents grbSUBMENU_XX_PINSBL_SBLK As GroupBox_DblBuffered
+    Friend WithEvents grbSUBMENU_XX_PINSBL_CTRL As GroupBox_DblBuffered
+    Friend WithEvents tblSUBMENU_XX_PINSBL_CTRL As TableLayoutPanel
+    Friend WithEvents lblSUBMENU_XX_PINSBL_CTRL_06 As Label_DblBuffered
+End Class

@@ -1,0 +1,49 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSUBMENU_01_02_PROT_11_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_10_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_09_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_08_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_07_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_06_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_05_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_04_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_03_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_02_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_01_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_13 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_15 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_12 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_11 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_10 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_08 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_09 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_07 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_06 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_02_PROT_01 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_01_01 As Panel_DblBuffered
+    Friend WithEvents tblSUBMENU_01_01 As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_02_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_01_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_08 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_07 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_06 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_04_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_01_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_04_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_01 As Label_DblBuffered
+End Class

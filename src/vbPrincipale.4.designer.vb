@@ -1,0 +1,52 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSUBMENU_01_01_SECT_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_01_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_02_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_03_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_02_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_03_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_05_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_06_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_07_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_05_08_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_03_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_01_SECT_06_03 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_06_01 As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_09_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_08_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_07 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_01 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_06_01_05 As Label_DblBuffered
+    Friend WithEvents pictSUBMENU_06_03 As PictureBox
+    Friend WithEvents pictSUBMENU_06_02 As PictureBox
+    Friend WithEvents pictSUBMENU_06_01 As PictureBox
+    Friend WithEvents panelSUBMENU_05_02 As Panel_DblBuffered
+    Friend WithEvents tblSUBMENU_05_COMANDI As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_05_COMANDI_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_COMANDI_01 As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_05_MENU As TableLayoutPanel_DblBuffered
+    Friend WithEvents lblSUBMENU_05_MENU_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_MENU_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_MENU_01 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_05_01 As Panel_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_05_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_04_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_05_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_04_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_02_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_01_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_05 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_02 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_01_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_01 As Label_DblBuffered
+    Friend WithEvents tblSUBMENU_05_01 As TableLayoutPanel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_03 As Panel_DblBuffered
+End Class

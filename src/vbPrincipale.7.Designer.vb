@@ -1,0 +1,51 @@
+Partial Class vbPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSUBMENU_05_01_SECT_03_INF As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_03_CMD As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_05_01_SECT_03 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_01_04_SECT_03_04 As Label_DblBuffered
+    Friend WithEvents lblSUBMENU_00 As Label_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_02_04 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_02_03 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_02_02 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_02_01 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_08 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_07 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_06 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_05 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_04 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_03 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_02 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_01 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_09 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_16 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_15 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_10 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_13 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_11 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_14 As Panel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_02_SECT_03_12 As Panel_DblBuffered
+    Friend WithEvents splitSUBMENU_05_03_01 As SplitContainer_DblBuffered
+    Friend WithEvents splitSUBMENU_05_03_02 As SplitContainer_DblBuffered
+    Friend WithEvents grbSUBMENU_05_03_SECT_01 As GroupBox_DblBuffered
+    Friend WithEvents listSUBMENU_05_03_SECT_01 As ListView
+    Friend WithEvents grbSUBMENU_05_03_SECT_02 As GroupBox_DblBuffered
+    Friend WithEvents grbSUBMENU_05_03_SECT_03 As GroupBox_DblBuffered
+    Friend WithEvents tblSUBMENU_05_03_SETC_03_EVE As TableLayoutPanel_DblBuffered
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_16 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_08 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_15 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_07 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_10 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_02 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_13 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_05 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_12 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_04 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_11 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_03 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_14 As Panel_DblBuffered
+    Friend WithEvents hsbSUBMENU_05_03_SECT_03_06 As HScrollBar
+    Friend WithEvents panelSUBMENU_05_03_SECT_03_08 As Panel_DblBuffered
+End Class
