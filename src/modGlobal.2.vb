@@ -109,7 +109,7 @@ Partial Module modGlobal
 
 #Region "GESTIONE WORKER per COMUNICAZIONE RCQ500W00"
     'Variabili per GESTIONE WORKER per COMUNICAZIONE RCQ500W00
-    Public commWORKER As New BackgroundWorker
+    Public WithEvents commWORKER As New BackgroundWorker
     ''' <summary>
     ''' The port is created with the library defaults (COM1, 9600 baud, 8 data bits, no parity, one
     ''' stop bit) and stays closed until Open is called. PortName cannot be changed while the port

@@ -11,7 +11,6 @@ Partial Module modGlobal
 #Region " OGGETTI "
 
 #Region " SERIALE "
-    Public WithEvents commWORKER As BackgroundWorker
 #End Region
 
 
@@ -41,12 +40,6 @@ Partial Module modGlobal
     ''' </summary>
     Public Const SERIALE_PACKET_NUM_BYTE As Integer = 64
 
-    Public Const FLASH_PROG_UTE_MAX = 2000 '0x7D0
-    Public Const PROTOCOL_WIEGAND_26_SITE_CH As Integer = 13
-    Public Const PROTOCOL_WIEGAND_37_CH As Integer = 10
-    Public Const PROTOCOL_WIEGAND_37_SITE_CH As Integer = 14
-    Public Const PROTOCOL_WIEGAND_37_D10302_BCD As Integer = 12
-    Public Const PROTOCOL_WIEGAND_50_CH As Integer = 11
 
 #End Region
 
@@ -183,7 +176,7 @@ Partial Module modGlobal
 
                 ' Discards leftovers, such as a late reply to a previous attempt, so they are not
                 ' taken as the answer to this packet.
-                commRCQ.ReadExisting()
+                If commRCQ.BytesToRead > 0 Then commRCQ.ReadExisting()
 
                 commRCQ.Write(SERIALE_DATA_Buffer_TX, 0, To_Write)
 

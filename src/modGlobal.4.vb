@@ -2,7 +2,6 @@ Partial Module modGlobal
 
 
 #Region "Global Declaration"
-    Public Const PROTOCOL_WIEGAND_50_CH As Integer = 11
 #End Region
 
 #Region "XTEA functions"

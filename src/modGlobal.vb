@@ -144,7 +144,6 @@ Partial Module modGlobal
     Public SERIALE_ByteToSent As Integer
 
     Public Const SERIALE_PACKET_START_CODE As Integer = &H43
-    Public Const SERIALE_PACKET_NUM_BYTE As Integer = &H40
     Public Const SERIALE_PACKET_MODE_CRYPT As Integer = &H5
 
     ''' <summary>
@@ -527,39 +526,11 @@ Partial Module modGlobal
 
     'SISTEMA RCQ
     '----------------------------------------------------------------------------------------------------
-    Public RCQ500W00_Utenti_S500()() As Byte
-    Public RCQ500W00_Utenti_S500_EVENTI()() As Byte
-    Public RCQ500W00_Utenti_DKS()() As Byte
-    Public RCQ500W00_Utenti_DKS_SERVICE()() As Byte
-    Public RCQ500W00_Utenti_DKS_EVENTI()() As Byte
-    Public RCQ500W00_Utenti_QUANOTIX()() As Byte
-    Public RCQ500W00_Utenti_INFO_S500()() As Byte
-    Public RCQ500W00_Utenti_INFO_DKS()() As Byte
-
-    Public RCQ500W00_Utenti_UTENTE()()() As Byte
-    Public RCQ500W00_Utenti_CANALE()()() As Byte
-    Public RCQ500W00_Utenti_ASTRO()()() As Byte
-
-    Public RCQ500W00_Eventi_FLASH()() As Byte
     Public RCQ500W00_Eventi_FLASH_NUM As Integer
 
     ''' <summary>
     ''' Each tmp table has the same declared shape as its live counterpart above.
     ''' </summary>
-    Public tmpRCQ500W00_Utenti_S500()() As Byte
-    Public tmpRCQ500W00_Utenti_S500_EVENTI()() As Byte
-    Public tmpRCQ500W00_Utenti_DKS()() As Byte
-    Public tmpRCQ500W00_Utenti_DKS_SERVICE()() As Byte
-    Public tmpRCQ500W00_Utenti_DKS_EVENTI()() As Byte
-    Public tmpRCQ500W00_Utenti_QUANOTIX()() As Byte
-    Public tmpRCQ500W00_Utenti_INFO_S500()() As Byte
-    Public tmpRCQ500W00_Utenti_INFO_DKS()() As Byte
-
-    Public tmpRCQ500W00_Utenti_UTENTE()()() As Byte
-    Public tmpRCQ500W00_Utenti_CANALE()()() As Byte
-    Public tmpRCQ500W00_Utenti_ASTRO()()() As Byte
-
-    Public tmpRCQ500W00_Eventi_FLASH()() As Byte
     Public tmpRCQ500W00_Eventi_FLASH_NUM As Integer
 
     'CLASSE MESSAGE
@@ -580,6 +551,5 @@ Partial Module modGlobal
 
     'GESTIONE MULTI LINGUA
     Public STRING_Lingua_CONFIG As Integer
-    Public STRING_Map_SISTEMA()() As String
 
 End Module

@@ -528,14 +528,14 @@ Partial Public Class vbPrincipale
         grbSUBMENU_03_01_SECT_01.SuspendLayout()
         ' The flag is raised so that clearing the boxes does not fire TextChanged and store
         ' "unset" into every service code.
-        ctrlSYSTEM.Set(ctrlSYSTEM.ESTERNA.PROSPETTO_03_GESTIONE, True)
+        ctrlSYSTEM.Set(5, True)
         txtSUBMENU_03_01_SECT_01_01.Text = ""
         txtSUBMENU_03_01_SECT_01_02.Text = ""
         txtSUBMENU_03_01_SECT_01_03.Text = ""
         txtSUBMENU_03_01_SECT_01_04.Text = ""
         txtSUBMENU_03_01_SECT_01_05.Text = ""
         txtSUBMENU_03_01_SECT_01_06.Text = ""
-        ctrlSYSTEM.Set(ctrlSYSTEM.ESTERNA.PROSPETTO_03_GESTIONE, False)
+        ctrlSYSTEM.Set(5, False)
         grbSUBMENU_03_01_SECT_01.ResumeLayout()
 
     End Sub
@@ -655,7 +655,7 @@ Partial Public Class vbPrincipale
                     txtSUBMENU_03_01_SECT_01_04.TextChanged, txtSUBMENU_03_01_SECT_01_05.TextChanged, txtSUBMENU_03_01_SECT_01_06.TextChanged
 
         '-	CONTROLLO GESTIONALE IN CARICAMENTO CODICI DA INTERFACCIA	-----------------------------
-        If (Not (ctrlSYSTEM.Get(ctrlSYSTEM.ESTERNA.PROSPETTO_03_GESTIONE))) Then
+        If (Not (ctrlSYSTEM.Get(5))) Then
 
             ' PROSPETTO_03_GESTIONE is raised while the boxes are filled from code. Changes made
             ' then are not written back into the service bytes.

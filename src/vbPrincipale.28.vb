@@ -24,7 +24,7 @@ Partial Public Class vbPrincipale
                 ' ctrlCONF stays set while the slot is filled in, so the combo's
                 ' SelectedIndexChanged handler does not refresh mid-update. It is cleared before
                 ' the single refresh at the end.
-                ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, True)
+                ctrlSYSTEM.Set(6, True)
 
                 lblSUBMENU_05_03_SECT_03_EVE_07.ForeColor = Color.FromArgb(238, 118, 22)
                 cmbSUBMENU_05_03_SECT_03_07.Enabled = True
@@ -50,12 +50,12 @@ Partial Public Class vbPrincipale
                 lblSUBMENU_05_03_SECT_03_CMD_08.Text = "+"
                 lblSUBMENU_05_03_SECT_03_CMD_08.Enabled = True
 
-                ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, False)
+                ctrlSYSTEM.Set(6, False)
 
                 INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
             End If
         ElseIf lblSUBMENU_05_03_SECT_03_CMD_07.Text = "-" Then
-            ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, True)
+            ctrlSYSTEM.Set(6, True)
 
             lblSUBMENU_05_03_SECT_03_EVE_07.ForeColor = Color.Silver
             cmbSUBMENU_05_03_SECT_03_07.SelectedIndex = -1
@@ -81,7 +81,7 @@ Partial Public Class vbPrincipale
             lblSUBMENU_05_03_SECT_03_CMD_08.Text = ""
             lblSUBMENU_05_03_SECT_03_CMD_08.Enabled = False
 
-            ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, False)
+            ctrlSYSTEM.Set(6, False)
 
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
@@ -94,7 +94,7 @@ Partial Public Class vbPrincipale
     Private Sub lblSUBMENU_05_03_SECT_03_CMD_08_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_05_03_SECT_03_CMD_08.Click
         If lblSUBMENU_05_03_SECT_03_CMD_08.Text = "+" Then
             If hsbSUBMENU_05_03_SECT_03_07.Value <> hsbSUBMENU_05_03_SECT_03_07.Maximum Then
-                ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, True)
+                ctrlSYSTEM.Set(6, True)
 
                 lblSUBMENU_05_03_SECT_03_EVE_08.ForeColor = Color.FromArgb(238, 118, 22)
                 cmbSUBMENU_05_03_SECT_03_08.Enabled = True
@@ -113,12 +113,12 @@ Partial Public Class vbPrincipale
                 lblSUBMENU_05_03_SECT_03_CMD_08.Text = "-"
                 lblSUBMENU_05_03_SECT_03_CMD_08.Enabled = True
 
-                ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, False)
+                ctrlSYSTEM.Set(6, False)
 
                 INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
             End If
         ElseIf lblSUBMENU_05_03_SECT_03_CMD_08.Text = "-" Then
-            ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, True)
+            ctrlSYSTEM.Set(6, True)
 
             lblSUBMENU_05_03_SECT_03_EVE_08.ForeColor = Color.Silver
             cmbSUBMENU_05_03_SECT_03_08.SelectedIndex = -1
@@ -138,7 +138,7 @@ Partial Public Class vbPrincipale
             lblSUBMENU_05_03_SECT_03_CMD_07.Text = "-"
             lblSUBMENU_05_03_SECT_03_CMD_08.Text = "+"
 
-            ctrlSYSTEM.Set(_CTRL_SYSTEM.ctrlCONF, False)
+            ctrlSYSTEM.Set(6, False)
 
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
@@ -149,49 +149,49 @@ Partial Public Class vbPrincipale
     ''' triggers a refresh. The same rule holds for all eight event combos below.
     ''' </summary>
     Private Sub cmbSUBMENU_05_03_SECT_03_01_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_01.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_02_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_02.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_03_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_03.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_04_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_04.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_05_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_05.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_06_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_06.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_07_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_07.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
 
     Private Sub cmbSUBMENU_05_03_SECT_03_08_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_03_SECT_03_08.SelectedIndexChanged
-        If Not ctrlSYSTEM.Get(_CTRL_SYSTEM.ctrlCONF) Then
+        If Not ctrlSYSTEM.Get(6) Then
             INTERFACE_Aggiornamento_SUBMENU_05_03_SECT_03()
         End If
     End Sub
@@ -506,7 +506,7 @@ Partial Public Class vbPrincipale
 
             ' The cycle is flagged for reset and sent back to task 1, so the connection starts
             ' over after the reset.
-            ctrlCICLO.Set(_CTRL_CICLO.ctrlRESET, True)
+            ctrlCICLO.Set(0, True)
             CICLO_Task_CODE = 1
         End If
 
