@@ -166,7 +166,7 @@ Partial Public Class vbPrincipale
     End Sub
 
 
-    Private Sub listSUBMENU_02_01_SECT_01_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub listSUBMENU_02_01_SECT_01_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles listSUBMENU_02_01_SECT_01.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' Channels can be toggled only while the list is in MultiSelect mode.
             If listSUBMENU_02_01_SECT_01.MultiSelect = False Then Exit Sub
@@ -234,7 +234,7 @@ Partial Public Class vbPrincipale
         End If
     End Sub
 
-    Private Sub listSUBMENU_02_01_SECT_01_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub listSUBMENU_02_01_SECT_01_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles listSUBMENU_02_01_SECT_01.MouseDoubleClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Editing a description needs at most one selected row.
             If listSUBMENU_02_01_SECT_01.SelectedIndices.Count <= 1 Then
@@ -349,13 +349,13 @@ Partial Public Class vbPrincipale
         varSUBMENU_02_01_SECT_02_07.Enabled = Abilitato
     End Sub
 
-    Private Sub varSUBMENU_02_01_SECT_02_xx_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub varSUBMENU_02_01_SECT_02_xx_KeyPress(sender As Object, e As KeyPressEventArgs) Handles varSUBMENU_02_01_SECT_02_01.KeyPress, varSUBMENU_02_01_SECT_02_02.KeyPress
         ' Only digits and backspace (8) pass. Other keys are turned into Chr(0) and marked
         ' handled.
         If (InStr("1234567890", e.KeyChar) = 0) And (Asc(e.KeyChar) <> 8) Then e.KeyChar = Chr(0) : e.Handled = True
     End Sub
 
-    Private Sub varSUBMENU_02_01_SECT_02_01_TextChanged(sender As Object, e As EventArgs)
+    Private Sub varSUBMENU_02_01_SECT_02_01_TextChanged(sender As Object, e As EventArgs) Handles varSUBMENU_02_01_SECT_02_01.TextChanged
         ' Bit 5 stops this handler from running again when it rewrites its own Text.
         If ctrlSYSTEM.Get(5) = False Then
             If varSUBMENU_02_01_SECT_02_01.Text = "" Then Exit Sub
@@ -370,7 +370,7 @@ Partial Public Class vbPrincipale
             ctrlSYSTEM.Set(5, False)
         End If
     End Sub
-    Private Sub varSUBMENU_02_01_SECT_02_02_TextChanged(sender As Object, e As EventArgs)
+    Private Sub varSUBMENU_02_01_SECT_02_02_TextChanged(sender As Object, e As EventArgs) Handles varSUBMENU_02_01_SECT_02_02.TextChanged
         If ctrlSYSTEM.Get(5) = False Then
             If varSUBMENU_02_01_SECT_02_02.Text = "" Then Exit Sub
             ctrlSYSTEM.Set(5, True)
@@ -425,13 +425,13 @@ Partial Public Class vbPrincipale
     ''' <summary>
     ''' Hides both page panels and returns to the main menu.
     ''' </summary>
-    Private Sub pictSUBMENU_03_Click(sender As Object, e As EventArgs)
+    Private Sub pictSUBMENU_03_Click(sender As Object, e As EventArgs) Handles pictSUBMENU_03.Click
         panelSUBMENU_03_01.Visible = False
         panelSUBMENU_03.Visible = False
         panelMENU.Visible = True
     End Sub
 
-    Private Sub lblSUBMENU_03_MENU_01_Click(sender As Object, e As EventArgs)
+    Private Sub lblSUBMENU_03_MENU_01_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_03_MENU_01.Click
         ' Only a label with a transparent BackColor reopens the page.
         If lblSUBMENU_03_MENU_01.BackColor <> Color.Transparent Then Exit Sub
 

@@ -745,7 +745,7 @@ Partial Public Class vbPrincipale
         '- Versione con : "Virtual ListView"	---------------------------------------
         listSUBMENU_03_01_SECT_02.VirtualMode = True
         listSUBMENU_03_01_SECT_02.SelectedIndices.Clear()
-        listSUBMENU_03_01_SECT_02.Items.Clear()
+        listSUBMENU_03_01_SECT_02.VirtualListSize = 0
         listSUBMENU_03_01_SECT_02.MultiSelect = False
         '-----------------------------------------------------------------------------
 

@@ -57,9 +57,9 @@ Partial Public Class vbPrincipale
                 ' Bytes 1 to 4 form a little-endian 32-bit event number. For example, 01 02 00 00
                 ' gives 513.
                 Numero_Evento = Numero_Evento Or RCQ500W00_Eventi_FLASH(Index)(1)
-                Numero_Evento = Numero_Evento Or RCQ500W00_Eventi_FLASH(Index)(2) << 8
-                Numero_Evento = Numero_Evento Or RCQ500W00_Eventi_FLASH(Index)(3) << 16
-                Numero_Evento = Numero_Evento Or RCQ500W00_Eventi_FLASH(Index)(4) << 24
+                Numero_Evento = Numero_Evento Or (CUInt(RCQ500W00_Eventi_FLASH(Index)(2)) << 8)
+                Numero_Evento = Numero_Evento Or (CUInt(RCQ500W00_Eventi_FLASH(Index)(3)) << 16)
+                Numero_Evento = Numero_Evento Or (CUInt(RCQ500W00_Eventi_FLASH(Index)(4)) << 24)
                 ' Row Utente of the list must exist, so the list needs at least 1000 rows. Column
                 ' 2 is compared as text with the decimal event number.
                 If listSUBMENU_03_01_SECT_02.Items(Utente).SubItems(2).Text = Numero_Evento.ToString Then
@@ -493,6 +493,19 @@ Partial Public Class vbPrincipale
 
     End Sub
 
+    Private Sub panelSUBMENU_04_02_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panelSUBMENU_04_02.VisibleChanged
+
+        ' The same colours mark the active tab for lblSUBMENU_04_MENU_02_Click.
+        If panelSUBMENU_04_02.Visible Then
+            lblSUBMENU_04_MENU_02.BackColor = Color.FromArgb(238, 118, 22)
+            lblSUBMENU_04_MENU_02.ForeColor = Color.White
+        Else
+            lblSUBMENU_04_MENU_02.BackColor = Color.Transparent
+            lblSUBMENU_04_MENU_02.ForeColor = Color.DimGray
+        End If
+
+    End Sub
+
     Public Sub INTERFACE_Inizializza_SUBMENU_04_01_SECT_01()
 
         grbSUBMENU_04_01_SECT_01.SuspendLayout()
@@ -522,9 +535,9 @@ Partial Public Class vbPrincipale
             ' It is capped at the 86016-slot capacity.
             ATS_Eventi_TOTALI = 0
             ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or SERIALE_DATA_Buffer_RX(14)
-            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or SERIALE_DATA_Buffer_RX(15) << 8
-            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or SERIALE_DATA_Buffer_RX(16) << 16
-            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or SERIALE_DATA_Buffer_RX(17) << 24
+            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or (CUInt(SERIALE_DATA_Buffer_RX(15)) << 8)
+            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or (CUInt(SERIALE_DATA_Buffer_RX(16)) << 16)
+            ATS_Eventi_TOTALI = ATS_Eventi_TOTALI Or (CUInt(SERIALE_DATA_Buffer_RX(17)) << 24)
             If ATS_Eventi_TOTALI > 86016 Then ATS_Eventi_TOTALI = 86016
             lblSUBMENU_04_01_SECT_01_01_VAL.Text = ATS_Eventi_TOTALI.ToString
             ' CInt rounds the percentage. For example, 43008 events give 50%, and 400 events give
@@ -539,9 +552,9 @@ Partial Public Class vbPrincipale
             Else
                 ATS_Eventi_PROGRESSIVO = 0
                 ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(14)
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(15) << 8
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(16) << 16
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(17) << 24
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(15)) << 8)
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(16)) << 16)
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(17)) << 24)
                 lblSUBMENU_04_01_SECT_01_03_VAL.Text = ATS_Eventi_PROGRESSIVO.ToString
             End If
         End If
@@ -557,9 +570,9 @@ Partial Public Class vbPrincipale
 
         Eventi_Letti = 0
         Eventi_Letti = Eventi_Letti Or SERIALE_DATA_Buffer_RX(14)
-        Eventi_Letti = Eventi_Letti Or SERIALE_DATA_Buffer_RX(15) << 8
-        Eventi_Letti = Eventi_Letti Or SERIALE_DATA_Buffer_RX(16) << 16
-        Eventi_Letti = Eventi_Letti Or SERIALE_DATA_Buffer_RX(17) << 24
+        Eventi_Letti = Eventi_Letti Or (CUInt(SERIALE_DATA_Buffer_RX(15)) << 8)
+        Eventi_Letti = Eventi_Letti Or (CUInt(SERIALE_DATA_Buffer_RX(16)) << 16)
+        Eventi_Letti = Eventi_Letti Or (CUInt(SERIALE_DATA_Buffer_RX(17)) << 24)
 
         If Eventi_Letti > 86016 Then Eventi_Letti = 86016
 
@@ -575,11 +588,280 @@ Partial Public Class vbPrincipale
             Else
                 ATS_Eventi_PROGRESSIVO = 0
                 ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(14)
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(15) << 8
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(16) << 16
-                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or SERIALE_DATA_Buffer_RX(17) << 24
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(15)) << 8)
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(16)) << 16)
+                ATS_Eventi_PROGRESSIVO = ATS_Eventi_PROGRESSIVO Or (CUInt(SERIALE_DATA_Buffer_RX(17)) << 24)
                 lblSUBMENU_04_01_SECT_01_03_VAL.Text = ATS_Eventi_PROGRESSIVO.ToString
             End If
+        End If
+
+    End Sub
+
+    Public Sub INTERFACE_Inizializza_SUBMENU_04_01_SECT_02()
+
+        grbSUBMENU_04_01_SECT_02.SuspendLayout()
+
+        ' Every criterion is cleared. The combo items stay: the LOAD command calls this routine
+        ' without INTERFACE_Caricamento_SUBMENU_04_01_SECT_02.
+        ' The day criterion is on only while the box of the date picker is ticked. Unticked, the
+        ' picker shows no date.
+        filterSUBMENU_04_01_SECT_02_01.ShowCheckBox = True
+        filterSUBMENU_04_01_SECT_02_01.Format = DateTimePickerFormat.Custom
+        filterSUBMENU_04_01_SECT_02_01.Checked = False
+        filterSUBMENU_04_01_SECT_02_01.CustomFormat = " "
+        filterSUBMENU_04_01_SECT_02_02.SelectedIndex = -1
+        filterSUBMENU_04_01_SECT_02_03.Text = ""
+        filterSUBMENU_04_01_SECT_02_04.SelectedIndex = -1
+
+        grbSUBMENU_04_01_SECT_02.ResumeLayout()
+
+    End Sub
+
+    Public Sub INTERFACE_Caricamento_SUBMENU_04_01_SECT_02()
+
+        lblSUBMENU_04_01_SECT_02_01.Text = INTERFACE_CaricaStringa(196)
+        lblSUBMENU_04_01_SECT_02_01.Tag = 196
+        lblSUBMENU_04_01_SECT_02_02.Text = INTERFACE_CaricaStringa(197)
+        lblSUBMENU_04_01_SECT_02_02.Tag = 197
+        lblSUBMENU_04_01_SECT_02_03.Text = INTERFACE_CaricaStringa(198)
+        lblSUBMENU_04_01_SECT_02_03.Tag = 198
+        lblSUBMENU_04_01_SECT_02_04.Text = INTERFACE_CaricaStringa(199)
+        lblSUBMENU_04_01_SECT_02_04.Tag = 199
+
+        lblSUBMENU_04_01_SECT_02_CMD_01.Text = INTERFACE_CaricaStringa(25)    'Applica filtro
+        lblSUBMENU_04_01_SECT_02_CMD_01.Tag = 25
+        lblSUBMENU_04_01_SECT_02_CMD_02.Text = INTERFACE_CaricaStringa(127)   'Azzera filtro
+        lblSUBMENU_04_01_SECT_02_CMD_02.Tag = 127
+
+        ' Channel item k stands for bit k of event byte 5, and the type items for the values of
+        ' event byte 0. These texts are the same in every language.
+        filterSUBMENU_04_01_SECT_02_02.DropDownStyle = ComboBoxStyle.DropDownList
+        filterSUBMENU_04_01_SECT_02_02.Items.Clear()
+        filterSUBMENU_04_01_SECT_02_02.Items.AddRange(New String() {"CH A", "CH B", "CH C", "CH D"})
+        ' A code has at most 10 digits (32 bits).
+        filterSUBMENU_04_01_SECT_02_03.MaxLength = 10
+        filterSUBMENU_04_01_SECT_02_04.DropDownStyle = ComboBoxStyle.DropDownList
+        filterSUBMENU_04_01_SECT_02_04.Items.Clear()
+        filterSUBMENU_04_01_SECT_02_04.Items.AddRange(New String() {"S500", "DKS", "AUTO"})
+
+    End Sub
+
+    Private Sub filterSUBMENU_04_01_SECT_02_01_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles filterSUBMENU_04_01_SECT_02_01.ValueChanged, filterSUBMENU_04_01_SECT_02_01.MouseUp
+
+        ' The date is shown only while the day criterion is ticked. Only
+        ' lblSUBMENU_04_01_SECT_02_CMD_01 applies the filter. Under Mono a click on the box raises
+        ' no ValueChanged, hence MouseUp as well.
+        If filterSUBMENU_04_01_SECT_02_01.Checked Then
+            filterSUBMENU_04_01_SECT_02_01.CustomFormat = "dd/MM/yyyy"
+        Else
+            filterSUBMENU_04_01_SECT_02_01.CustomFormat = " "
+        End If
+
+    End Sub
+
+    Private Sub filterSUBMENU_04_01_SECT_02_03_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles filterSUBMENU_04_01_SECT_02_03.KeyPress
+
+        ' Only digits and backspace (code 8) are accepted. Any other key is swallowed.
+        If InStr("1234567890", e.KeyChar) = 0 And Not Asc(e.KeyChar) = 8 Then
+            e.KeyChar = Nothing
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub lblSUBMENU_04_01_SECT_02_CMD_01_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSUBMENU_04_01_SECT_02_CMD_01.Click
+
+        INTERFACE_Caricamento_SUBMENU_04_01_SECT_03()
+
+    End Sub
+
+    Private Sub lblSUBMENU_04_01_SECT_02_CMD_02_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSUBMENU_04_01_SECT_02_CMD_02.Click
+
+        INTERFACE_Inizializza_SUBMENU_04_01_SECT_02()
+        INTERFACE_Caricamento_SUBMENU_04_01_SECT_03()
+
+    End Sub
+
+    Private Sub lblSUBMENU_04_01_SECT_02_CMD_xx_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSUBMENU_04_01_SECT_02_CMD_01.MouseEnter, lblSUBMENU_04_01_SECT_02_CMD_02.MouseEnter
+        Dim Label As Label
+
+        Label = sender
+        Label.ForeColor = Color.DimGray
+
+    End Sub
+
+    Private Sub lblSUBMENU_04_01_SECT_02_CMD_xx_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSUBMENU_04_01_SECT_02_CMD_01.MouseLeave, lblSUBMENU_04_01_SECT_02_CMD_02.MouseLeave
+        Dim Label As Label
+
+        Label = sender
+        Label.ForeColor = Color.DarkGray
+
+    End Sub
+
+    Public Sub INTERFACE_Inizializza_SUBMENU_04_01_SECT_03()
+
+        grbSUBMENU_04_01_SECT_03.SuspendLayout()
+
+        'colonne: numero, giorno, ora, canale, codice, tipo, esito
+        listSUBMENU_04_01_SECT_03.Columns(0).Width = 55
+        listSUBMENU_04_01_SECT_03.Columns(1).Width = 80
+        listSUBMENU_04_01_SECT_03.Columns(2).Width = 70
+        listSUBMENU_04_01_SECT_03.Columns(3).Width = 70
+        listSUBMENU_04_01_SECT_03.Columns(4).Width = 100
+        listSUBMENU_04_01_SECT_03.Columns(5).Width = 55
+        listSUBMENU_04_01_SECT_03.Columns(6).Width = 90
+
+        ' The rows come from listSUBMENU_04_01_SECT_0x_RetrieveVirtualItem. The list stays empty
+        ' until INTERFACE_Caricamento_SUBMENU_04_01_SECT_03 sets its size.
+        listSUBMENU_04_01_SECT_03.VirtualMode = True
+        listSUBMENU_04_01_SECT_03.SelectedIndices.Clear()
+        listSUBMENU_04_01_SECT_03.VirtualListSize = 0
+        listSUBMENU_04_01_SECT_03.MultiSelect = False
+
+        grbSUBMENU_04_01_SECT_03.ResumeLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies the loaded events that meet every filter criterion, oldest first, into
+    ''' tmpRCQ500W00_Eventi_FLASH and shows them. With no criterion all RCQ500W00_Eventi_FLASH_NUM
+    ''' events are shown, which is how the export tells an unfiltered list.
+    ''' </summary>
+    Public Sub INTERFACE_Caricamento_SUBMENU_04_01_SECT_03()
+        Dim Codice As UInt32
+        Dim Giorno As String = filterSUBMENU_04_01_SECT_02_01.Value.ToString("ddMMyy", Globalization.CultureInfo.InvariantCulture)
+
+        tmpRCQ500W00_Eventi_FLASH_NUM = 0
+        For Index As Integer = 0 To RCQ500W00_Eventi_FLASH_NUM - 1
+            Dim Evento() As Byte = RCQ500W00_Eventi_FLASH(Index)
+            ' Bytes 10 to 12 hold day, month and year as BCD, so their hex digits read as ddMMyy.
+            If filterSUBMENU_04_01_SECT_02_01.Checked AndAlso Hex(Evento(10)).PadLeft(2, "0") & Hex(Evento(11)).PadLeft(2, "0") & Hex(Evento(12)).PadLeft(2, "0") <> Giorno Then Continue For
+            If filterSUBMENU_04_01_SECT_02_02.SelectedIndex <> -1 AndAlso (Evento(5) And (1 << filterSUBMENU_04_01_SECT_02_02.SelectedIndex)) = 0 Then Continue For
+            Codice = Evento(1) Or (CUInt(Evento(2)) << 8) Or (CUInt(Evento(3)) << 16) Or (CUInt(Evento(4)) << 24)
+            If filterSUBMENU_04_01_SECT_02_03.Text <> "" AndAlso Val(filterSUBMENU_04_01_SECT_02_03.Text) <> Codice Then Continue For
+            Select Case filterSUBMENU_04_01_SECT_02_04.SelectedIndex
+                Case 0 : If Evento(0) <> FLASH_EVENTO_TYPE_S500_ENA And Evento(0) <> FLASH_EVENTO_TYPE_S500_DIS Then Continue For
+                Case 1 : If Evento(0) <> FLASH_EVENTO_TYPE_DKS_ENA And Evento(0) <> FLASH_EVENTO_TYPE_DKS_DIS Then Continue For
+                Case 2 : If Evento(0) <> FLASH_EVENTO_TYPE_AUTO Then Continue For
+            End Select
+            Array.Copy(Evento, tmpRCQ500W00_Eventi_FLASH(tmpRCQ500W00_Eventi_FLASH_NUM), 16)
+            tmpRCQ500W00_Eventi_FLASH_NUM += 1
+        Next
+
+        listSUBMENU_04_01_SECT_03.SelectedIndices.Clear()
+        listSUBMENU_04_01_SECT_03.VirtualListSize = tmpRCQ500W00_Eventi_FLASH_NUM
+        If tmpRCQ500W00_Eventi_FLASH_NUM > 0 Then listSUBMENU_04_01_SECT_03.Items(0).EnsureVisible()
+        listSUBMENU_04_01_SECT_03.Refresh()
+
+    End Sub
+
+    ''' <summary>
+    ''' Builds the rows of both event lists. The event list reads the filtered copy
+    ''' tmpRCQ500W00_Eventi_FLASH; the last-event list has one row, the slot read by
+    ''' INTERFACE_Caricamento_SUBMENU_04_01_SECT_04. The export writes columns 0 to 5.
+    ''' </summary>
+    Private Sub listSUBMENU_04_01_SECT_0x_RetrieveVirtualItem(ByVal sender As Object, ByVal e As RetrieveVirtualItemEventArgs) Handles listSUBMENU_04_01_SECT_03.RetrieveVirtualItem, listSUBMENU_04_01_SECT_04.RetrieveVirtualItem
+        Dim Evento() As Byte
+        Dim Numero As Integer
+        Dim Canale As String = ""
+        Dim Tipo As String = "-"
+        Dim Esito As String = "-"
+        Dim item As New ListViewItem
+
+        If sender Is listSUBMENU_04_01_SECT_04 Then
+            Numero = CInt(UltimoEvento_SUBMENU_04_01_SECT_04)
+            Evento = RCQ500W00_Eventi_FLASH(Numero - 1)
+        Else
+            Numero = e.ItemIndex + 1
+            Evento = tmpRCQ500W00_Eventi_FLASH(e.ItemIndex)
+        End If
+
+        '--> CANALE: bit k of byte 5 is channel k (CH A = bit 0).
+        For Bit As Integer = 0 To 3
+            If (Evento(5) And (1 << Bit)) <> 0 Then Canale &= "ABCD".Chars(Bit)
+        Next
+        If Canale = "" Then Canale = "-" Else Canale = "CH " & Canale
+
+        '--> TIPO ed ESITO: byte 0.
+        Select Case Evento(0)
+            Case FLASH_EVENTO_TYPE_S500_ENA : Tipo = "S500" : Esito = INTERFACE_CaricaStringa(128)
+            Case FLASH_EVENTO_TYPE_S500_DIS : Tipo = "S500" : Esito = INTERFACE_CaricaStringa(129)
+            Case FLASH_EVENTO_TYPE_DKS_ENA : Tipo = "DKS" : Esito = INTERFACE_CaricaStringa(128)
+            Case FLASH_EVENTO_TYPE_DKS_DIS : Tipo = "DKS" : Esito = INTERFACE_CaricaStringa(129)
+            Case FLASH_EVENTO_TYPE_AUTO : Tipo = "AUTO"
+        End Select
+
+        item.Text = Numero.ToString
+        item.UseItemStyleForSubItems = False
+        ' Day and time are BCD, printed with Hex as in the last-access column of the user lists.
+        item.SubItems.Add(Hex(Evento(10)).PadLeft(2, "0") & "/" & Hex(Evento(11)).PadLeft(2, "0") & "/20" & Hex(Evento(12)).PadLeft(2, "0"))
+        item.SubItems.Add(Hex(Evento(13)).PadLeft(2, "0") & ":" & Hex(Evento(14)).PadLeft(2, "0") & ":" & Hex(Evento(15)).PadLeft(2, "0"))
+        item.SubItems.Add(Canale)
+        item.SubItems.Add((Evento(1) Or (CUInt(Evento(2)) << 8) Or (CUInt(Evento(3)) << 16) Or (CUInt(Evento(4)) << 24)).ToString)
+        item.SubItems.Add(Tipo)
+        item.SubItems.Add(Esito)
+        ' Set values are orange and "-" is DimGray, as in the user lists.
+        For Each Colonna As Integer In New Integer() {3, 5, 6}
+            If item.SubItems(Colonna).Text = "-" Then
+                item.SubItems(Colonna).ForeColor = Color.DimGray
+            Else
+                item.SubItems(Colonna).ForeColor = Color.FromArgb(238, 118, 22)
+            End If
+        Next
+
+        e.Item = item
+
+    End Sub
+
+    ' Number of the event shown in the last-event list (index + 1); 0 while none is shown.
+    Private UltimoEvento_SUBMENU_04_01_SECT_04 As UInt32
+
+    Public Sub INTERFACE_Inizializza_SUBMENU_04_01_SECT_04()
+
+        grbSUBMENU_04_01_SECT_04.SuspendLayout()
+
+        ' Same columns as the event list, whose handler also builds this list's row.
+        listSUBMENU_04_01_SECT_04.Columns(0).Width = 55
+        listSUBMENU_04_01_SECT_04.Columns(1).Width = 80
+        listSUBMENU_04_01_SECT_04.Columns(2).Width = 70
+        listSUBMENU_04_01_SECT_04.Columns(3).Width = 70
+        listSUBMENU_04_01_SECT_04.Columns(4).Width = 100
+        listSUBMENU_04_01_SECT_04.Columns(5).Width = 55
+        listSUBMENU_04_01_SECT_04.Columns(6).Width = 90
+
+        listSUBMENU_04_01_SECT_04.VirtualMode = True
+        listSUBMENU_04_01_SECT_04.VirtualListSize = 0
+
+        grbSUBMENU_04_01_SECT_04.ResumeLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads the newest event, number ATS_Eventi_TOTALI at index ATS_Eventi_TOTALI - 1, into its
+    ''' slot of RCQ500W00_Eventi_FLASH and shows it. With no event, or if the read fails, the list
+    ''' is empty and the number stays 0, so the next update tries again.
+    ''' </summary>
+    Public Sub INTERFACE_Caricamento_SUBMENU_04_01_SECT_04()
+
+        listSUBMENU_04_01_SECT_04.VirtualListSize = 0
+        UltimoEvento_SUBMENU_04_01_SECT_04 = 0
+        If ATS_Eventi_TOTALI > 0 AndAlso RCQ500W00_Evento_FLASH_READ(CInt(ATS_Eventi_TOTALI) - 1, 1) Then
+            UltimoEvento_SUBMENU_04_01_SECT_04 = ATS_Eventi_TOTALI
+            listSUBMENU_04_01_SECT_04.VirtualListSize = 1
+        End If
+        listSUBMENU_04_01_SECT_04.Refresh()
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on each PAIR tick right after INTERFACE_Aggiornamento_SUBMENU_04_01_SECT_01, which has
+    ''' refreshed ATS_Eventi_TOTALI and may have replaced the reply buffer, so only the total is
+    ''' used here. The panel is asked again only when the total has changed.
+    ''' </summary>
+    Public Sub INTERFACE_Aggiornamento_SUBMENU_04_01_SECT_04()
+
+        If Not (ATS_Eventi_TOTALI = UltimoEvento_SUBMENU_04_01_SECT_04) Then
+            INTERFACE_Caricamento_SUBMENU_04_01_SECT_04()
         End If
 
     End Sub

@@ -5,6 +5,57 @@ Partial Public Class vbPrincipale
 
 #Region "SUBMENU_04_02 (SET QUANOTIX)"
 
+    ''' <summary>
+    ''' Draws the page from byte 12 of a fresh configuration read: bit &amp;H4 'Overlapping', bit
+    ''' &amp;H8 'Monitoring'. A set bit is a function that is on (Tag 46); its click handler then
+    ''' sends the OFF command (85, 87). The click handlers rebuild the page through this routine.
+    ''' </summary>
+    Public Sub INTERFACE_Inizializza_SUBMENU_04_02()
+        panelSUBMENU_04_02.SuspendLayout()
+        ' This page has no command bar. INTERFACE_Inizializza_SUBMENU_04_01 shows it again.
+        lblSUBMENU_04_COMANDI_01.Visible = False
+        lblSUBMENU_04_COMANDI_02.Visible = False
+        ' The return value is not checked; the labels are drawn from ATM_MEMORIA_Buffer either way.
+        RCQ500W00_ParamCONFIG_READ(False)
+        lblSUBMENU_04_02_SECT_01.Text = INTERFACE_CaricaStringa(182)
+        lblSUBMENU_04_02_SECT_01.Tag = 182
+        lblSUBMENU_04_02_SECT_01_01.Text = INTERFACE_CaricaStringa(183)
+        lblSUBMENU_04_02_SECT_01_01.Tag = 183
+        If (ATM_MEMORIA_Buffer(12) And &H4) = &H4 Then
+            lblSUBMENU_04_02_SECT_01_CMD.Text = INTERFACE_CaricaStringa(46)
+            lblSUBMENU_04_02_SECT_01_CMD.Tag = 46
+            lblSUBMENU_04_02_SECT_01_CMD.TextAlign = ContentAlignment.MiddleRight
+            lblSUBMENU_04_02_SECT_01_CMD.ForeColor = Color.Gray
+        Else
+            lblSUBMENU_04_02_SECT_01_CMD.Text = INTERFACE_CaricaStringa(47)
+            lblSUBMENU_04_02_SECT_01_CMD.Tag = 47
+            lblSUBMENU_04_02_SECT_01_CMD.TextAlign = ContentAlignment.MiddleLeft
+            lblSUBMENU_04_02_SECT_01_CMD.ForeColor = Color.DarkGray
+        End If
+        lblSUBMENU_04_02_SECT_02.Text = INTERFACE_CaricaStringa(184)
+        lblSUBMENU_04_02_SECT_02.Tag = 184
+        lblSUBMENU_04_02_SECT_02_01.Text = INTERFACE_CaricaStringa(185)
+        lblSUBMENU_04_02_SECT_02_01.Tag = 185
+        If (ATM_MEMORIA_Buffer(12) And &H8) = &H8 Then
+            lblSUBMENU_04_02_SECT_02_CMD.Text = INTERFACE_CaricaStringa(46)
+            lblSUBMENU_04_02_SECT_02_CMD.Tag = 46
+            lblSUBMENU_04_02_SECT_02_CMD.TextAlign = ContentAlignment.MiddleRight
+            lblSUBMENU_04_02_SECT_02_CMD.ForeColor = Color.Gray
+        Else
+            lblSUBMENU_04_02_SECT_02_CMD.Text = INTERFACE_CaricaStringa(47)
+            lblSUBMENU_04_02_SECT_02_CMD.Tag = 47
+            lblSUBMENU_04_02_SECT_02_CMD.TextAlign = ContentAlignment.MiddleLeft
+            lblSUBMENU_04_02_SECT_02_CMD.ForeColor = Color.DarkGray
+        End If
+        lblSUBMENU_04_02_SECT_03.Text = INTERFACE_CaricaStringa(186)
+        lblSUBMENU_04_02_SECT_03.Tag = 186
+        lblSUBMENU_04_02_SECT_03_01.Text = INTERFACE_CaricaStringa(187)
+        lblSUBMENU_04_02_SECT_03_01.Tag = 187
+        lblSUBMENU_04_02_SECT_03_02.Text = INTERFACE_CaricaStringa(188)
+        lblSUBMENU_04_02_SECT_03_02.Tag = 188
+        panelSUBMENU_04_02.ResumeLayout()
+    End Sub
+
 #Region "SUBMENU_04_02_SECT_01 (MODO)"
 
     '>>>>> ROUTINE CARICAMENTO - SUBMENU_04_02_SECT_01 (EVENTO)<<<<<

@@ -5,7 +5,7 @@ Partial Public Class vbPrincipale
 
     ' SUBMENU_05_02 > UTENTE > SECTION 02 [COMANDI] > [COMANDI] > MODIFICA
     ' MODIFICA - CONFERMA
-    Private Sub lblSUBMENU_05_COMANDI_02_Click(sender As Object, e As EventArgs)
+    Private Sub lblSUBMENU_05_COMANDI_02_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_05_COMANDI_02.Click
 
         Dim POSIZIONE_CONTROL As Integer
         Dim UTENTE_INIZIALE As Integer
@@ -250,7 +250,7 @@ MODIFICA_SUBMENU_05_03:
 
     ' SUBMENU_05 > UTENTE > SECTION 03 [COMANDI]  > [EXPORT]
     ' MODIFICA
-    Private Sub lblSUBMENU_05_COMANDI_03_Click(sender As Object, e As EventArgs)
+    Private Sub lblSUBMENU_05_COMANDI_03_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_05_COMANDI_03.Click
 
         ' VERIFICO QUALE PAGINA È CARICATA
         If (panelSUBMENU_05_01.Visible = True) Then Exit Sub
@@ -353,7 +353,7 @@ MODIFICA_SUBMENU_05_03:
     ' SUBMENU_05_02 > UTENTE > SECTION 03 [COMANDI]  > [IMPORT]
     ' CONTROLLO IMPORT
     ' CONFERMA
-    Private Sub lblSUBMENU_05_COMANDI_04_Click(sender As Object, e As EventArgs)
+    Private Sub lblSUBMENU_05_COMANDI_04_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_05_COMANDI_04.Click
 
         If (panelSUBMENU_05_01.Visible = True) Then Exit Sub
         If (panelSUBMENU_05_02.Visible = True) Then GoTo PROGRAMMA_SUBMENU_05_02

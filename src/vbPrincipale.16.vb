@@ -462,6 +462,17 @@ Partial Public Class vbPrincipale
         lblSUBMENU_05_02_SECT_02_03.Tag = 113
         lblSUBMENU_05_02_SECT_02_04.Text = INTERFACE_CaricaStringa(114)
         lblSUBMENU_05_02_SECT_02_04.Tag = 114
+        ' The four output channels of the CHANNEL page, language-neutral: item k is the stored
+        ' value k + 1 (see INTERFACE_Caricamento_SUBMENU_05_02_SECT_02).
+        Dim Canali() As String = {"CHA - TA - OUT1", "CHB - TC - OUT2", "CHC - TD - OUT3", "CHD - TL - OUT4"}
+        cmbSUBMENU_05_02_SECT_02_01.Items.Clear()
+        cmbSUBMENU_05_02_SECT_02_01.Items.AddRange(Canali)
+        cmbSUBMENU_05_02_SECT_02_02.Items.Clear()
+        cmbSUBMENU_05_02_SECT_02_02.Items.AddRange(Canali)
+        cmbSUBMENU_05_02_SECT_02_03.Items.Clear()
+        cmbSUBMENU_05_02_SECT_02_03.Items.AddRange(Canali)
+        cmbSUBMENU_05_02_SECT_02_04.Items.Clear()
+        cmbSUBMENU_05_02_SECT_02_04.Items.AddRange(Canali)
         INTERFACE_Inizializza_SUBMENU_05_02_SECT_02(False, True)
         grbSUBMENU_05_02_SECT_03.Text = INTERFACE_CaricaStringa(110)
         grbSUBMENU_05_02_SECT_03.Tag = 110
@@ -521,6 +532,321 @@ Partial Public Class vbPrincipale
     Public Sub INTERFACE_Caricamento_SUBMENU_05_02_SECT_01()
     End Sub
 
+    ''' <summary>
+    ''' Builds each of the 2000 rows on demand, because the list runs in virtual mode. Row i is the
+    ''' programming record i of RCQ500W00_Utenti_QUANOTIX and RCQ500W00_Utenti_UTENTE: rows 0 to 999
+    ''' show S500 user i, rows 1000 to 1999 show DKS user i - 1000 (FLASH_PROG_UTE_MAX is twice
+    ''' I2C_DKS_NUM_UTE_MAX). The four columns are number, type, code and description, decoded as
+    ''' in the S500 and DKS lists.
+    ''' </summary>
+    Private Sub listSUBMENU_05_02_SECT_01_RetrieveVirtualItem(sender As Object, e As RetrieveVirtualItemEventArgs) Handles listSUBMENU_05_02_SECT_01.RetrieveVirtualItem
+
+        Dim CODICE_NUMERO As UInt32
+        Dim lista_TIPO As String = "-"
+        Dim lista_KEY As String = "-"
+        Dim lista_INFO As String = "-"
+        Dim INFO() As Byte = Nothing
+
+        Dim i As Integer = e.ItemIndex
+
+        If i < I2C_RAD_NUM_UTE_MAX Then
+
+            '--> UTENTE S500
+            If RCQ500W00_Utenti_S500(i) IsNot Nothing Then
+                CODICE_NUMERO = CUInt(RCQ500W00_Utenti_S500(i)(0)) Or (CUInt(RCQ500W00_Utenti_S500(i)(1)) << 8) Or (CUInt(RCQ500W00_Utenti_S500(i)(2)) << 16) Or (CUInt(RCQ500W00_Utenti_S500(i)(3)) << 24)
+                If (CODICE_NUMERO <> &HFFFFFFFFUI And CODICE_NUMERO <> 0) Then
+                    lista_TIPO = "S500"
+                    lista_KEY = CODICE_NUMERO.ToString
+                    INFO = RCQ500W00_Utenti_INFO_S500(i)
+                End If
+            End If
+
+        Else
+
+            '--> UTENTE DKS
+            Dim indx As Integer = i - I2C_RAD_NUM_UTE_MAX
+            If RCQ500W00_Utenti_DKS(indx) IsNot Nothing Then
+                Dim DKS_CODE_KEY As UInt32 = (CUInt(RCQ500W00_Utenti_DKS(indx)(0)) Or (CUInt(RCQ500W00_Utenti_DKS(indx)(1)) << 8) Or (CUInt(RCQ500W00_Utenti_DKS(indx)(2)) << 16))
+                CODICE_NUMERO = CUInt(RCQ500W00_Utenti_DKS(indx)(3)) Or (CUInt(RCQ500W00_Utenti_DKS(indx)(4)) << 8) Or (CUInt(RCQ500W00_Utenti_DKS(indx)(5)) << 16) Or (CUInt(RCQ500W00_Utenti_DKS(indx)(6)) << 24)
+                ' Same order as the DKS list: a KEY row first, then a valid RFID code wins.
+                If DKS_CODE_KEY <> 0 Then
+                    lista_TIPO = "KEY"
+                    lista_KEY = ChrW((RCQ500W00_Utenti_DKS(indx)(0) And 15) + 48) & ChrW(((RCQ500W00_Utenti_DKS(indx)(0) >> 4) And 15) + 48) & ChrW((RCQ500W00_Utenti_DKS(indx)(1) And 15) + 48) & ChrW(((RCQ500W00_Utenti_DKS(indx)(1) >> 4) And 15) + 48) & ChrW((RCQ500W00_Utenti_DKS(indx)(2) And 15) + 48) & ChrW(((RCQ500W00_Utenti_DKS(indx)(2) >> 4) And 15) + 48)
+                    lista_KEY = lista_KEY.TrimEnd(">").Replace(":", ChrW(48))
+                    INFO = RCQ500W00_Utenti_INFO_DKS(indx)
+                End If
+                If CODICE_NUMERO <> &HFFFFFFFFUI AndAlso CODICE_NUMERO <> 0 Then
+                    lista_TIPO = "RFID"
+                    lista_KEY = CODICE_NUMERO.ToString
+                    INFO = RCQ500W00_Utenti_INFO_DKS(indx)
+                End If
+            End If
+
+        End If
+
+        '--> DESCRIZIONE
+        If INFO IsNot Nothing AndAlso INFO(0) <> 255 Then
+            lista_INFO = System.Text.Encoding.ASCII.GetString(INFO, 0, 16).TrimEnd(" "c)
+            If lista_INFO = "" Then lista_INFO = "-"
+        End If
+
+        ' A virtual ListView requires e.Item to be set for every requested index.
+        e.Item = New ListViewItem(New String() {(i + 1).ToString, lista_TIPO, lista_KEY, lista_INFO})
+
+    End Sub
+
+    ''' <summary>
+    ''' Nothing happens when the selection becomes empty, so the previous user's values stay shown.
+    ''' </summary>
+    Private Sub listSUBMENU_05_02_SECT_01_SelectedIndexChanged(sender As Object, e As EventArgs) Handles listSUBMENU_05_02_SECT_01.SelectedIndexChanged
+
+        If listSUBMENU_05_02_SECT_01.SelectedIndices.Count <> 0 Then
+
+            ' Flag 5 stops the loaded values from firing the write-back handlers of the combos and
+            ' timer controls.
+            ctrlSYSTEM.Set(5, True)
+
+            Dim IndexUtente As Integer = listSUBMENU_05_02_SECT_01.SelectedIndices(0)
+
+            INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 1)
+            INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 2)
+            INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 3)
+            INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 4)
+            ' Only day rows whose label is white are loaded.
+            If lblSUBMENU_05_02_SECT_03_DAY_01.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 1, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_02.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 2, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_03.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 3, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_04.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 4, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_05.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 5, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_06.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 6, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_07.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 7, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+            If lblSUBMENU_05_02_SECT_03_DAY_08.ForeColor = Color.White Then
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 8, listSUBMENU_05_02_SECT_01.MultiSelect)
+            End If
+
+            ctrlSYSTEM.Set(5, False)
+
+        End If
+
+    End Sub
+
+    Private Sub listSUBMENU_05_02_SECT_01_VirtualItemsSelectionRangeChanged(sender As Object, e As ListViewVirtualItemsSelectionRangeChangedEventArgs) Handles listSUBMENU_05_02_SECT_01.VirtualItemsSelectionRangeChanged
+
+        If listSUBMENU_05_02_SECT_01.SelectedIndices.Count <> 0 Then
+
+            ' A shift-range selection in virtual mode raises this event instead of
+            ' SelectedIndexChanged, which only happens in edit mode (MultiSelect on).
+            If listSUBMENU_05_02_SECT_01.MultiSelect Then
+
+                ctrlSYSTEM.Set(5, True)
+
+                ' With several users selected, the controls show the first one, while edits apply
+                ' to all of them.
+                Dim IndexUtente As Integer = listSUBMENU_05_02_SECT_01.SelectedIndices(0)
+
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 1)
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 2)
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 3)
+                INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(IndexUtente, 4)
+                If lblSUBMENU_05_02_SECT_03_DAY_01.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 1, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_02.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 2, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_03.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 3, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_04.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 4, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_05.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 5, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_06.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 6, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_07.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 7, True)
+                End If
+                If lblSUBMENU_05_02_SECT_03_DAY_08.ForeColor = Color.White Then
+                    INTERFACE_Caricamento_SUBMENU_05_02_SECT_03(IndexUtente, 8, True)
+                End If
+
+                ctrlSYSTEM.Set(5, False)
+
+            End If
+
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "SECT_02"
+
+    Public Sub INTERFACE_Inizializza_SUBMENU_05_02_SECT_02(ByVal Enable As Boolean, ByVal Full As Boolean)
+
+        grbSUBMENU_05_02_SECT_02.SuspendLayout()
+        ' Flag 5 is held so that clearing the combos below does not write to any user's data.
+        ctrlSYSTEM.Set(5, True)
+
+        cmbSUBMENU_05_02_SECT_02_01.Enabled = Enable
+        cmbSUBMENU_05_02_SECT_02_02.Enabled = Enable
+        cmbSUBMENU_05_02_SECT_02_03.Enabled = Enable
+        cmbSUBMENU_05_02_SECT_02_04.Enabled = Enable
+        lblSUBMENU_05_02_SECT_02_01.Enabled = Enable
+        lblSUBMENU_05_02_SECT_02_02.Enabled = Enable
+        lblSUBMENU_05_02_SECT_02_03.Enabled = Enable
+        lblSUBMENU_05_02_SECT_02_04.Enabled = Enable
+
+        ' When Full is False, only the enabled state changes and the values shown are kept.
+        If Full = True Then
+
+            cmbSUBMENU_05_02_SECT_02_01.SelectedIndex = -1
+            cmbSUBMENU_05_02_SECT_02_02.SelectedIndex = -1
+            cmbSUBMENU_05_02_SECT_02_03.SelectedIndex = -1
+            cmbSUBMENU_05_02_SECT_02_04.SelectedIndex = -1
+
+        End If
+
+        ctrlSYSTEM.Set(5, False)
+        grbSUBMENU_05_02_SECT_02.ResumeLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows byte Canale - 1 of the user's QUANOTIX record in combo Canale (1 = CH A ... 4 = CH D).
+    ''' The stored value 1 to 4 is the output channel, item 0 to 3 (the board default is 1, 2, 3, 4);
+    ''' 255 (erased) or any other value shows no selection. Flag 5 is held here, because the clear
+    ''' command calls this loader without it.
+    ''' </summary>
+    Public Sub INTERFACE_Caricamento_SUBMENU_05_02_SECT_02(ByVal Utente As Integer, ByVal Canale As Integer)
+        Dim Valore As Integer, Sender_Comb As ComboBox
+        Dim Stato As Boolean = ctrlSYSTEM.Get(5)
+
+        Valore = 255
+        If RCQ500W00_Utenti_QUANOTIX(Utente) IsNot Nothing Then
+            Valore = RCQ500W00_Utenti_QUANOTIX(Utente)(Canale - 1)
+        End If
+
+        If Canale = 1 Then
+            Sender_Comb = cmbSUBMENU_05_02_SECT_02_01
+        ElseIf Canale = 2 Then
+            Sender_Comb = cmbSUBMENU_05_02_SECT_02_02
+        ElseIf Canale = 3 Then
+            Sender_Comb = cmbSUBMENU_05_02_SECT_02_03
+        Else
+            Sender_Comb = cmbSUBMENU_05_02_SECT_02_04
+        End If
+
+        ctrlSYSTEM.Set(5, True)
+
+        If Valore >= 1 AndAlso Valore <= Sender_Comb.Items.Count Then
+            Sender_Comb.SelectedIndex = Valore - 1
+        Else
+            Sender_Comb.SelectedIndex = -1
+        End If
+
+        ctrlSYSTEM.Set(5, Stato)
+
+    End Sub
+
+    Private Sub cmbSUBMENU_05_02_SECT_02_xx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSUBMENU_05_02_SECT_02_01.SelectedIndexChanged, cmbSUBMENU_05_02_SECT_02_02.SelectedIndexChanged, cmbSUBMENU_05_02_SECT_02_03.SelectedIndexChanged, cmbSUBMENU_05_02_SECT_02_04.SelectedIndexChanged
+        Dim Valore As Byte, Canale As Integer, Sender_Comb As ComboBox
+
+        If ctrlSYSTEM.Get(5) = False Then
+
+            Sender_Comb = CType(sender, ComboBox)
+
+            ' With no user selected there is nothing to write, so the four combos are cleared
+            ' instead.
+            If listSUBMENU_05_02_SECT_01.SelectedIndices.Count = 0 Then
+                cmbSUBMENU_05_02_SECT_02_01.SelectedIndex = -1
+                cmbSUBMENU_05_02_SECT_02_02.SelectedIndex = -1
+                cmbSUBMENU_05_02_SECT_02_03.SelectedIndex = -1
+                cmbSUBMENU_05_02_SECT_02_04.SelectedIndex = -1
+                lblSUBMENU_05_COMANDI_02.Select()
+                Exit Sub
+            End If
+
+            ' The combo gives the byte of the QUANOTIX record: CH A to CH D.
+            If Sender_Comb Is cmbSUBMENU_05_02_SECT_02_01 Then
+                Canale = RCQ500W00_QUANOTIX_OFFSET.RCQ500W00_QUANOTIX_CHA
+            ElseIf Sender_Comb Is cmbSUBMENU_05_02_SECT_02_02 Then
+                Canale = RCQ500W00_QUANOTIX_OFFSET.RCQ500W00_QUANOTIX_CHB
+            ElseIf Sender_Comb Is cmbSUBMENU_05_02_SECT_02_03 Then
+                Canale = RCQ500W00_QUANOTIX_OFFSET.RCQ500W00_QUANOTIX_CHC
+            Else
+                Canale = RCQ500W00_QUANOTIX_OFFSET.RCQ500W00_QUANOTIX_CHD
+            End If
+
+            ' This is the inverse of the loader's mapping: no selection gives 255, item 0 to 3
+            ' gives 1 to 4.
+            If Sender_Comb.SelectedIndex = -1 Then
+                Valore = 255
+            Else
+                Valore = Sender_Comb.SelectedIndex + 1
+            End If
+
+            For Each IndexUtente As Integer In listSUBMENU_05_02_SECT_01.SelectedIndices
+                RCQ500W00_Utenti_QUANOTIX(IndexUtente)(Canale) = Valore
+            Next
+
+            lblSUBMENU_05_COMANDI_02.Select()
+
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "SECT_03"
+
+    ''' <summary>
+    ''' Resets the section to its starting state: the first day label is highlighted and the rows
+    ''' are cleared in daily mode.
+    ''' </summary>
+    Public Sub INTERFACE_Inizializza_SUBMENU_05_02_SECT_03()
+        grbSUBMENU_05_02_SECT_03.SuspendLayout()
+        ' Only the first day label gets the highlight, which matches the Giorno value of 1 passed
+        ' to the clear below.
+        lblSUBMENU_05_02_SECT_03_DAY_01.BackColor = Color.FromArgb(238, 118, 22)
+        lblSUBMENU_05_02_SECT_03_DAY_01.ForeColor = Color.White
+        lblSUBMENU_05_02_SECT_03_DAY_02.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_02.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_03.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_03.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_04.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_04.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_05.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_05.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_06.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_06.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_07.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_07.ForeColor = Color.DimGray
+        lblSUBMENU_05_02_SECT_03_DAY_08.BackColor = Color.Transparent
+        lblSUBMENU_05_02_SECT_03_DAY_08.ForeColor = Color.DimGray
+        INTERFACE_TipoEventi_SUBMENU_05_02_SECT_03(False)
+        ' Giorno 1 is below 8, so the rows are set up as times of day, with a 0 to 1439 minute
+        ' range.
+        INTERFACE_Cancellazione_SUBMENU_05_02_SECT_03(False, 1)
+        grbSUBMENU_05_02_SECT_03.ResumeLayout()
+    End Sub
 
 #End Region
 

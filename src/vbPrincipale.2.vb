@@ -441,7 +441,6 @@ Partial Public Class vbPrincipale
                 commRCQ.DataBits = 8
                 commRCQ.Handshake = Handshake.None
                 commRCQ.Parity = Parity.None
-                commRCQ.ReceivedBytesThreshold = 64
                 commRCQ.StopBits = 1
 
                 ' If Open fails, execution jumps to L0 and returns True with CICLO_Task_CODE still

@@ -29,13 +29,13 @@ Partial Public Class vbPrincipale
                     ' All four user tables get the same computed time for the day.
                     RCQ500W00_Utenti_ASTRO(1)(Giorno)(0) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(1)(Giorno)(1) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(1)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(1)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(1)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                     RCQ500W00_Utenti_ASTRO(2)(Giorno)(0) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(2)(Giorno)(1) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(2)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(2)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(2)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                     RCQ500W00_Utenti_ASTRO(3)(Giorno)(0) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(3)(Giorno)(1) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(3)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(3)(Giorno)(2) = (RCQ500W00_Utenti_ASTRO(3)(Giorno)(2) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                 End If
                 ' The False result goes into bytes 4 to 6 with the same 20-bit packing. Byte 3 is
                 ' never written here.
@@ -45,13 +45,13 @@ Partial Public Class vbPrincipale
                     RCQ500W00_Utenti_ASTRO(0)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                     RCQ500W00_Utenti_ASTRO(1)(Giorno)(4) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(1)(Giorno)(5) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(1)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(1)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(1)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                     RCQ500W00_Utenti_ASTRO(2)(Giorno)(4) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(2)(Giorno)(5) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(2)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(2)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(2)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                     RCQ500W00_Utenti_ASTRO(3)(Giorno)(4) = CByte(ASTRO_Time And &HFF)
                     RCQ500W00_Utenti_ASTRO(3)(Giorno)(5) = CByte((ASTRO_Time >> 8) And &HFF)
-                    RCQ500W00_Utenti_ASTRO(3)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(0)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
+                    RCQ500W00_Utenti_ASTRO(3)(Giorno)(6) = (RCQ500W00_Utenti_ASTRO(3)(Giorno)(6) And &HF0) Or CByte((ASTRO_Time >> 16) And &HF)
                 End If
             Next
             ' The dash stays when the calculation returns False for today, so a failed day never

@@ -260,14 +260,14 @@ Partial Public Class vbPrincipale
             If Not File.Exists(DirectoryLavoro & "\" & "ZVL622_00.pdf") Then
                 Dim streamPDF As Byte() = My.Resources.zvl622_00
 
-                Using fsSource As FileStream = New FileStream("ZVL622_00.pdf", FileMode.Create)
+                Using fsSource As FileStream = New FileStream(DirectoryLavoro & "\" & "ZVL622_00.pdf", FileMode.Create)
                     fsSource.Write(streamPDF, 0, streamPDF.Length)
                 End Using
 
             End If
 
             pictSUBMENU_06_03.Cursor = Cursors.Hand
-            System.Diagnostics.Process.Start("ZVL622_00.pdf")
+            System.Diagnostics.Process.Start(DirectoryLavoro & "\" & "ZVL622_00.pdf")
         Catch ex As Exception
             pictSUBMENU_06_03.Cursor = Cursors.Hand
             Exit Sub

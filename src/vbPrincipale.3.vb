@@ -377,16 +377,16 @@ DISCARD_CONFIGFILE:
         progressPRINCIPALE.Hide()
         INTERFACE_Aggiornamento_TOOLTIP()
         'LISTA MENU INFINITO
-        panelSUBMENU_00.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_00.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_00.Height) / 2)))
+        panelSUBMENU_00.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_00.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_00.Height) / 2)))
         panelSUBMENU_00.Visible = False
         lblSUBMENU_00.Text = INTERFACE_CaricaStringa(099)
         lblSUBMENU_00.Tag = 099
         'LISTA MENU FIRMWARE
-        panelSUBMENU_EXP.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_EXP.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_EXP.Height) / 2)))
+        panelSUBMENU_EXP.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_EXP.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_EXP.Height) / 2)))
         panelSUBMENU_EXP.Visible = False
         lblSUBMENU_EXP.Text = INTERFACE_CaricaStringa(230)
         lblSUBMENU_EXP.Tag = 230
-        panelSUBMENU_IMP.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_IMP.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_IMP.Height) / 2)))
+        panelSUBMENU_IMP.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_IMP.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_IMP.Height) / 2)))
         panelSUBMENU_IMP.Visible = False
         lblSUBMENU_IMP.Text = INTERFACE_CaricaStringa(231)
         lblSUBMENU_IMP.Tag = 231
@@ -429,27 +429,27 @@ DISCARD_CONFIGFILE:
         panelSUBMENU_06.Visible = False
         panelSUBMENU_06.Enabled = True
         ' SUBMENU MESSAGGIO DIALOGO PIN CONFERMATO
-        panelSUBMENU_XX_PININS.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PININS.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PININS.Height) / 2)))
+        panelSUBMENU_XX_PININS.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PININS.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PININS.Height) / 2)))
         panelSUBMENU_XX_PININS.Visible = False
         panelSUBMENU_XX_PININS.Enabled = True
         ' SUBMENU MESSAGGIO DIALOGO PIN ERRATO
-        panelSUBMENU_XX_PINFOR.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PINFOR.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PINFOR.Height) / 2)))
+        panelSUBMENU_XX_PINFOR.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PINFOR.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PINFOR.Height) / 2)))
         panelSUBMENU_XX_PINFOR.Visible = False
         panelSUBMENU_XX_PINFOR.Enabled = True
         ' SUBMENU SBLOCCO PIN COMMAND HORIZ
-        panelSUBMENU_XX_PINSBL.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PINSBL.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PINSBL.Height) / 2)))
+        panelSUBMENU_XX_PINSBL.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PINSBL.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PINSBL.Height) / 2)))
         panelSUBMENU_XX_PINSBL.Visible = False
         panelSUBMENU_XX_PINSBL.Enabled = True
         ' SUBMENU MODIFICA PIN COMMAND HORIZ
-        panelSUBMENU_XX_PINMOD.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PINMOD.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PINMOD.Height) / 2)))
+        panelSUBMENU_XX_PINMOD.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PINMOD.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PINMOD.Height) / 2)))
         panelSUBMENU_XX_PINMOD.Visible = False
         panelSUBMENU_XX_PINMOD.Enabled = True
         ' SUBMENU ABILITAZIONE PIN
-        panelSUBMENU_XX_PINENA.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PINENA.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PINENA.Height) / 2)))
+        panelSUBMENU_XX_PINENA.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PINENA.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PINENA.Height) / 2)))
         panelSUBMENU_XX_PINENA.Visible = False
         panelSUBMENU_XX_PINENA.Enabled = True
         ' SUBMENU DISABILITAZIONE PIN
-        panelSUBMENU_XX_PINDIS.Location = New Point(CInt(((splitPrincipale.Panel1.Width - panelSUBMENU_XX_PINDIS.Width) / 2)), CInt(((splitPrincipale.Panel1.Height - panelSUBMENU_XX_PINDIS.Height) / 2)))
+        panelSUBMENU_XX_PINDIS.Location = New Point(CInt(((splitPrincipale.Panel1.Size.Width - panelSUBMENU_XX_PINDIS.Width) / 2)), CInt(((splitPrincipale.Panel1.Size.Height - panelSUBMENU_XX_PINDIS.Height) / 2)))
         panelSUBMENU_XX_PINDIS.Visible = False
         panelSUBMENU_XX_PINDIS.Enabled = True
     End Sub

@@ -217,6 +217,264 @@ Partial Public Class vbPrincipale
 
     End Function
 
+    ''' <summary>
+    ''' Same return codes as RCQ500W00_IMPORTA_ProgrammazioneCANALE. Only after every check has
+    ''' passed is the configuration read from the interface, bytes 2 (protocol), 3 (functions) and 4
+    ''' (mode) patched with the low nibbles from the file and written back, and the serial module
+    ''' restarted as after a protocol or mode change. There is no later apply step.
+    ''' </summary>
+    Public Function RCQ500W00_IMPORTA_Configurazione(Progress As Boolean) As Integer
+
+        Try
+            If Progress = True Then Call PROGRESSBAR_Controllo_INIZIA(3)
+
+            Dim ESITO As Integer = RCQ500W00_IMPORTA_VerificaFile(RCQ500W00_FILE_HEAD_TYPE_CONFIG, VERS_FILE_TYPE_CONFIG)
+            If ESITO <> 0 Then Return ESITO
+
+            '-- Il DATA BLOCK porta i nibble bassi dei byte 2, 3 e 4 della configurazione
+            Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_FILE_Buffer_DATA, 0, 3)
+            Call PROGRESSBAR_Controllo_AGGIORNA(1)
+
+            '----- LETTURA PARAMETRI DI CONFIGURAZIONE -----
+            If RCQ500W00_ParamCONFIG_READ(False) = False Then Return 1 '-- Errore inatteso
+            Call PROGRESSBAR_Controllo_AGGIORNA(1)
+
+            '----- COPIO LA CONFIGURAZIONE ATTUALE -----
+            System.Array.Copy(ATM_MEMORIA_Buffer, 0, AFM_MEMORIA_Buffer, 0, 32)
+
+            ' The export keeps only the low nibble of each byte, so the upper nibble stays as the
+            ' interface holds it.
+            For i As Integer = 0 To 2
+                AFM_MEMORIA_Buffer(2 + i) = (AFM_MEMORIA_Buffer(2 + i) And &HF0) Or (RCQ500W00_FILE_Buffer_DATA(i) And &HF)
+            Next
+
+            '----- Aggiornamento Configurazione -----
+            If RCQ500W00_ParamCONFIG_SAVE(False) = False Then Return 1 '-- Errore inatteso
+            Call RCQ500W00_SendCommand(&H5F, &HA2, 0, 100)
+
+            Call PROGRESSBAR_Controllo_FINISCI()
+
+            Return 0
+
+        Catch ex As Exception
+            Return 1 '-- Errore inatteso
+        Finally
+            Call RCQ500W00_IMPORTA_ChiudiFile()
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Same return codes as RCQ500W00_IMPORTA_ProgrammazioneCANALE. Fills the 1000 S500 codes
+    ''' (8 bytes each) and then their 1000 descriptions (16 bytes each) in memory only; APPLY
+    ''' writes them to the interface and CANCEL restores the backup taken by the caller.
+    ''' </summary>
+    Public Function RCQ500W00_IMPORTA_CodiciS500(Progress As Boolean) As Integer
+
+        Try
+            If Progress = True Then Call PROGRESSBAR_Controllo_INIZIA(1000 * 2)
+
+            Dim ESITO As Integer = RCQ500W00_IMPORTA_VerificaFile(RCQ500W00_FILE_HEAD_TYPE_S500, VERS_FILE_TYPE_S500)
+            If ESITO <> 0 Then Return ESITO
+
+            '-- CODICI S500
+            For i As Integer = 0 To 999
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_S500(i), 0, 8)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            '-- INFO CODICI S500
+            For i As Integer = 0 To 999
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_INFO_S500(i), 0, 16)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            Call PROGRESSBAR_Controllo_FINISCI()
+
+            Return 0
+
+        Catch ex As Exception
+            Return 1 '-- Errore inatteso
+        Finally
+            Call RCQ500W00_IMPORTA_ChiudiFile()
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Same return codes as RCQ500W00_IMPORTA_ProgrammazioneCANALE. Fills the 1000 DKS keys
+    ''' (8 bytes each), their 1000 descriptions (16 bytes each) and the 6 service codes (4 bytes
+    ''' each) in memory only, then shows the imported service codes in section 01.
+    ''' </summary>
+    Public Function RCQ500W00_IMPORTA_UtentiDKS(Progress As Boolean) As Integer
+
+        Try
+            If Progress = True Then Call PROGRESSBAR_Controllo_INIZIA(2006)
+
+            Dim ESITO As Integer = RCQ500W00_IMPORTA_VerificaFile(RCQ500W00_FILE_HEAD_TYPE_DKS, VERS_FILE_TYPE_DKS)
+            If ESITO <> 0 Then Return ESITO
+
+            '-- UTENTI_DKS_CHIAVE
+            For i As Integer = 0 To 999
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_DKS(i), 0, 8)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            '-- UTENTI_DKS_EXT
+            For i As Integer = 0 To 999
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_INFO_DKS(i), 0, 16)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            '-- UTENTI_DKS_SERVICE
+            For i As Integer = 0 To 5
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_DKS_SERVICE(i), 0, 4)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            ' The caller does not reload the service code boxes. The flag keeps their TextChanged
+            ' from storing the shown text back over the imported codes.
+            ctrlSYSTEM.Set(5, True)
+            Call INTERFACE_Caricamento_SUBMENU_03_01_SECT_01()
+            ctrlSYSTEM.Set(5, False)
+
+            Call PROGRESSBAR_Controllo_FINISCI()
+
+            Return 0
+
+        Catch ex As Exception
+            Return 1 '-- Errore inatteso
+        Finally
+            Call RCQ500W00_IMPORTA_ChiudiFile()
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Same return codes as RCQ500W00_IMPORTA_ProgrammazioneCANALE. Fills the 2000 user
+    ''' programmes (8 records of 32 bytes each) and then their 2000 four-byte records in memory
+    ''' only; APPLY writes them to the interface and CANCEL restores the backup taken by the caller.
+    ''' </summary>
+    Public Function RCQ500W00_IMPORTA_ProgrammazioneUTENTE(Progress As Boolean) As Integer
+
+        Try
+            If Progress = True Then Call PROGRESSBAR_Controllo_INIZIA(2000 + 2000)
+
+            Dim ESITO As Integer = RCQ500W00_IMPORTA_VerificaFile(RCQ500W00_FILE_HEAD_TYPE_UTENTE, VERS_FILE_TYPE_UTENTE)
+            If ESITO <> 0 Then Return ESITO
+
+            '-- PROGRAMMAZIONE UTENTI: 8 record da 32 byte per utente
+            For i As Integer = 0 To FLASH_PROG_UTE_MAX - 1
+                For m As Integer = 0 To 7
+                    Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_UTENTE(i)(m), 0, 32)
+                Next
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            '-- QUANOTIX: 4 byte per utente
+            For i As Integer = 0 To FLASH_PROG_UTE_MAX - 1
+                Call PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_Utenti_QUANOTIX(i), 0, 4)
+                Call PROGRESSBAR_Controllo_AGGIORNA(1)
+            Next
+
+            Call PROGRESSBAR_Controllo_FINISCI()
+
+            Return 0
+
+        Catch ex As Exception
+            Return 1 '-- Errore inatteso
+        Finally
+            Call RCQ500W00_IMPORTA_ChiudiFile()
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' The checks of RCQ500W00_IMPORTA_ProgrammazioneCANALE, in the same order and with the same
+    ''' codes, for the file kind given by its TYPE and VERS header words. Returns 0 with the
+    ''' reader open on the copy at offset 16, the start of the data block. Exceptions go to the
+    ''' caller, which returns 1 for them.
+    ''' </summary>
+    Private Function RCQ500W00_IMPORTA_VerificaFile(Tipo As UInt16, Versione As UInt16) As Integer
+
+        Call RCQ500W00_IMPORTA_ChiudiFile()
+
+        If Not System.IO.File.Exists(FileToUpload) Then Return 2 '-- File non trovato
+
+        Call System.IO.File.Copy(FileToUpload, DirectoryLavoro & "\IMPORT.tmp", True)
+        FileToUpload = DirectoryLavoro & "\IMPORT.tmp"
+
+        PC_Importa_Stream = System.IO.File.Open(FileToUpload, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        PC_Importa_BinaryReader = New System.IO.BinaryReader(PC_Importa_Stream)
+
+        '-- Verifica lunghezza minima file
+        If PC_Importa_BinaryReader.BaseStream.Length < 16 Then Return 3 '-- File non compatibile
+
+        '-- Leggi il blocco di controllo
+        PC_Importa_BinaryReader.BaseStream.Position = 0
+        RCQ500W00_FILE_Buffer_CTRL = PC_Importa_BinaryReader.ReadBytes(8)
+        Call XTEA_Decrypt(RCQ500W00_FILE_Buffer_CTRL, 67)
+        RCQ500W00_FILE_Control_CHECK_HEAD = BitConverter.ToUInt32(RCQ500W00_FILE_Buffer_CTRL, 0)
+        RCQ500W00_FILE_Control_CHECK_DATA = BitConverter.ToUInt32(RCQ500W00_FILE_Buffer_CTRL, 4)
+
+        '-- Leggi il blocco di header
+        RCQ500W00_FILE_Buffer_HEAD = PC_Importa_BinaryReader.ReadBytes(8)
+        Call XTEA_Decrypt(RCQ500W00_FILE_Buffer_HEAD, 67)
+        RCQ500W00_FILE_Checksum_HEAD = 0
+        For i As Integer = 0 To 7
+            RCQ500W00_FILE_Checksum_HEAD += RCQ500W00_FILE_Buffer_HEAD(i)
+        Next
+
+        '-- Verifica il checksum dell'header
+        If RCQ500W00_FILE_Checksum_HEAD <> RCQ500W00_FILE_Control_CHECK_HEAD Then Return 4 '-- Errore di integrità
+
+        '-- Verifichiamo il codice del CLIENTE
+        If BitConverter.ToUInt16(RCQ500W00_FILE_Buffer_HEAD, RCQ500W00_FILE_OFF_AREA_HEAD_TYPE) <> Tipo Then Return 5 '-- File non compatibile
+
+        '-- Verifichiamo il codice del PROTOCOLLO
+        If BitConverter.ToUInt16(RCQ500W00_FILE_Buffer_HEAD, RCQ500W00_FILE_OFF_AREA_HEAD_VERS) <> Versione Then Return 6 '-- File non compatibile
+
+        '-- Verifichiamo il tipo di CODICE
+        If BitConverter.ToUInt16(RCQ500W00_FILE_Buffer_HEAD, RCQ500W00_FILE_OFF_AREA_HEAD_PCOD) <> RCQ500W00_FILE_HEAD_PCODE Then Return 7 '-- File non compatibile
+
+        '-- Verifica la lunghezza totale del file
+        RCQ500W00_FILE_Header_SIZE = BitConverter.ToUInt16(RCQ500W00_FILE_Buffer_HEAD, RCQ500W00_FILE_OFF_AREA_HEAD_SIZE)
+        If PC_Importa_BinaryReader.BaseStream.Length <> RCQ500W00_FILE_Header_SIZE * 1024 + 16 Then Return 3 '-- File non compatibile
+
+        '-- Verifica checksum DATA
+        RCQ500W00_FILE_Checksum_DATA = 0
+        For i As Integer = 0 To RCQ500W00_FILE_Header_SIZE - 1
+            PC_Importa_BinaryReader.BaseStream.Read(RCQ500W00_FILE_Buffer_DATA, 0, 1024)
+            For k As Integer = 0 To 1023
+                RCQ500W00_FILE_Checksum_DATA += RCQ500W00_FILE_Buffer_DATA(k)
+            Next
+        Next
+        If RCQ500W00_FILE_Checksum_DATA <> RCQ500W00_FILE_Control_CHECK_DATA Then Return 4 '-- Errore di integrità
+
+        PC_Importa_BinaryReader.BaseStream.Position = 16
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' Closes the reader and deletes IMPORT.tmp, whatever the outcome of the import.
+    ''' </summary>
+    Private Sub RCQ500W00_IMPORTA_ChiudiFile()
+
+        If PC_Importa_BinaryReader IsNot Nothing Then
+            Call PC_Importa_BinaryReader.Close()
+            Call PC_Importa_Stream.Close()
+            Call PC_Importa_Stream.Dispose()
+            PC_Importa_BinaryReader = Nothing
+        End If
+
+        If System.IO.File.Exists(DirectoryLavoro & "\IMPORT.tmp") Then
+            Call System.IO.File.Delete(DirectoryLavoro & "\IMPORT.tmp")
+        End If
+
+    End Sub
+
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -151,7 +151,7 @@ Partial Public Class vbPrincipale
 
     Private Sub lblSUBMENU_01_02_PROT_xx_CMD_MouseEnter(sender As Object, e As EventArgs) Handles _
         lblSUBMENU_01_02_PROT_01_CMD.MouseEnter, lblSUBMENU_01_02_PROT_02_CMD.MouseEnter, lblSUBMENU_01_02_PROT_03_CMD.MouseEnter, lblSUBMENU_01_02_PROT_04_CMD.MouseEnter, lblSUBMENU_01_02_PROT_05_CMD.MouseEnter, lblSUBMENU_01_02_PROT_06_CMD.MouseEnter, lblSUBMENU_01_02_PROT_07_CMD.MouseEnter, lblSUBMENU_01_02_PROT_08_CMD.MouseEnter, _
-        lblSUBMENU_01_02_PROT_09_CMD.MouseEnter, lblSUBMENU_01_02_PROT_10_CMD.MouseEnter, lblSUBMENU_01_02_PROT_11_CMD.MouseEnter, lblSUBMENU_01_02_PROT_12_CMD.MouseEnter, lblSUBMENU_01_02_PROT_13_CMD.MouseEnter, lblSUBMENU_01_02_PROT_15_CMD.MouseEnter
+        lblSUBMENU_01_02_PROT_09_CMD.MouseEnter, lblSUBMENU_01_02_PROT_10_CMD.MouseEnter, lblSUBMENU_01_02_PROT_11_CMD.MouseEnter, lblSUBMENU_01_02_PROT_12_CMD.MouseEnter, lblSUBMENU_01_02_PROT_13_CMD.MouseEnter, lblSUBMENU_01_02_PROT_14_CMD.MouseEnter, lblSUBMENU_01_02_PROT_15_CMD.MouseEnter
         ' Hover moves each row one step darker than its resting colour: marked rows go from Gray
         ' to DimGray, the others from DarkGray to Gray. Any control added to this Handles list
         ' must be a Label, or CType throws.
@@ -166,7 +166,7 @@ Partial Public Class vbPrincipale
 
     Private Sub lblSUBMENU_01_02_PROT_xx_CMD_MouseLeave(sender As Object, e As EventArgs) Handles _
         lblSUBMENU_01_02_PROT_01_CMD.MouseLeave, lblSUBMENU_01_02_PROT_02_CMD.MouseLeave, lblSUBMENU_01_02_PROT_03_CMD.MouseLeave, lblSUBMENU_01_02_PROT_04_CMD.MouseLeave, lblSUBMENU_01_02_PROT_05_CMD.MouseLeave, lblSUBMENU_01_02_PROT_06_CMD.MouseLeave, lblSUBMENU_01_02_PROT_07_CMD.MouseLeave, lblSUBMENU_01_02_PROT_08_CMD.MouseLeave, _
-        lblSUBMENU_01_02_PROT_09_CMD.MouseLeave, lblSUBMENU_01_02_PROT_10_CMD.MouseLeave, lblSUBMENU_01_02_PROT_11_CMD.MouseLeave, lblSUBMENU_01_02_PROT_12_CMD.MouseLeave, lblSUBMENU_01_02_PROT_13_CMD.MouseLeave, lblSUBMENU_01_02_PROT_15_CMD.MouseLeave
+        lblSUBMENU_01_02_PROT_09_CMD.MouseLeave, lblSUBMENU_01_02_PROT_10_CMD.MouseLeave, lblSUBMENU_01_02_PROT_11_CMD.MouseLeave, lblSUBMENU_01_02_PROT_12_CMD.MouseLeave, lblSUBMENU_01_02_PROT_13_CMD.MouseLeave, lblSUBMENU_01_02_PROT_14_CMD.MouseLeave, lblSUBMENU_01_02_PROT_15_CMD.MouseLeave
         ' Puts back the resting colours. These must stay the same as the ones assigned in
         ' INTERFACE_Inizializza_SUBMENU_01_02, otherwise a row changes colour after the first
         ' hover.

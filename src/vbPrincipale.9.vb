@@ -708,7 +708,7 @@ Partial Public Class vbPrincipale
 
         'Imposto la selezione singola della tabella.
         listSUBMENU_02_01_SECT_01.SelectedIndices.Clear()
-        listSUBMENU_02_01_SECT_01.Items.Clear()
+        listSUBMENU_02_01_SECT_01.VirtualListSize = 0
 
         'Disabilito la selezione multipla degli utenti.
         listSUBMENU_02_01_SECT_01.MultiSelect = False

@@ -1,0 +1,30 @@
+''' <summary>
+''' The program's own start: splash, main window with its fade in, main menu; then the panel stand-in
+''' answers and the connection comes up.
+''' </summary>
+<Collection("Programma")>
+Public Class AvvioTests
+
+    Private ReadOnly P As Programma
+
+    Public Sub New(programma As Programma)
+        P = programma
+    End Sub
+
+    <Fact>
+    Public Sub Avvio_MostraMenuPrincipale_SoloInfoAttivo()
+        Assert.True(P.Leggi(Function() P.Principale.Visible))
+        ' The main menu was shown, and until a panel answers only INFO (pictMENU_06) can be clicked;
+        ' the others show Cursors.No.
+        Assert.Equal({False, False, False, False, False, True}, P.MenuAvvio)
+    End Sub
+
+    <Fact>
+    Public Sub Avvio_PannelloRisponde_MenuSbloccato()
+        P.AttendiPannello()
+        ' With no PIN set, the first PAIR tick reads the whole board and unlocks menus 01-05.
+        P.Attendi(Function() {P.Principale.pictMENU_01, P.Principale.pictMENU_02, P.Principale.pictMENU_03, P.Principale.pictMENU_04, P.Principale.pictMENU_05, P.Principale.pictMENU_06}.All(Function(m) m.Cursor = Cursors.Hand), 120, "the menu to unlock")
+        Assert.Equal(3, P.Leggi(Function() CyraTix.CICLO_Task_CODE))
+    End Sub
+
+End Class
