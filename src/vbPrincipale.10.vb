@@ -266,7 +266,7 @@ Partial Public Class vbPrincipale
             listSUBMENU_02_01_SECT_01_TextEdit.MaxLength = 16
             ' The editor is placed over the subitem found by the hit test of the same
             ' double-click.
-            listSUBMENU_02_01_SECT_01_TextEdit.Bounds = listSUBMENU_02_01_SECT_01_Info.SubItem.Bounds
+            listSUBMENU_02_01_SECT_01_TextEdit.Bounds = grbSUBMENU_02_01_SECT_01.RectangleToClient(listSUBMENU_02_01_SECT_01.RectangleToScreen(listSUBMENU_02_01_SECT_01_Info.SubItem.Bounds))
             listSUBMENU_02_01_SECT_01_TextEdit.Text = listSUBMENU_02_01_SECT_01_Info.SubItem.Text
             listSUBMENU_02_01_SECT_01_TextEdit.Focus()
             listSUBMENU_02_01_SECT_01_TextEdit.Show()

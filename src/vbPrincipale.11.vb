@@ -255,6 +255,7 @@ Partial Public Class vbPrincipale
 
                         ' On success the imported data is only in memory. The panel enters edit
                         ' mode, so APPLICA must save it to the device or ANNULLA discard it.
+                        pictSUBMENU_03.Enabled = False
                         listSUBMENU_03_01_SECT_02.MultiSelect = True
                         listSUBMENU_03_01_SECT_02.Items.Item(0).EnsureVisible()
                         INTERFACE_Abilitazione_SUBMENU_03_01_SECT_01(True)

@@ -704,7 +704,7 @@ Partial Public Class vbPrincipale
 
         'colonne: numero, giorno, ora, canale, codice, tipo, esito
         listSUBMENU_04_01_SECT_03.Columns(0).Width = 55
-        listSUBMENU_04_01_SECT_03.Columns(1).Width = 80
+        listSUBMENU_04_01_SECT_03.Columns(1).Width = 90
         listSUBMENU_04_01_SECT_03.Columns(2).Width = 70
         listSUBMENU_04_01_SECT_03.Columns(3).Width = 70
         listSUBMENU_04_01_SECT_03.Columns(4).Width = 100
@@ -822,7 +822,7 @@ Partial Public Class vbPrincipale
 
         ' Same columns as the event list, whose handler also builds this list's row.
         listSUBMENU_04_01_SECT_04.Columns(0).Width = 55
-        listSUBMENU_04_01_SECT_04.Columns(1).Width = 80
+        listSUBMENU_04_01_SECT_04.Columns(1).Width = 90
         listSUBMENU_04_01_SECT_04.Columns(2).Width = 70
         listSUBMENU_04_01_SECT_04.Columns(3).Width = 70
         listSUBMENU_04_01_SECT_04.Columns(4).Width = 100

@@ -272,7 +272,7 @@ Partial Public Class vbPrincipale
         End If
     End Sub
 
-    Private Sub lblSUBMENU_05_01_SECT_xx_CMD_MouseEnter(sender As Object, e As EventArgs) Handles lblSUBMENU_05_01_SECT_01_CMD.MouseEnter, lblSUBMENU_05_01_SECT_02_CMD.MouseEnter, lblSUBMENU_05_01_SECT_03_CMD.MouseEnter, lblSUBMENU_05_01_SECT_04_CMD.MouseEnter
+    Private Sub lblSUBMENU_05_01_SECT_xx_CMD_MouseEnter(sender As Object, e As EventArgs) Handles lblSUBMENU_05_01_SECT_01_CMD.MouseEnter, lblSUBMENU_05_01_SECT_02_CMD.MouseEnter, lblSUBMENU_05_01_SECT_03_CMD.MouseEnter, lblSUBMENU_05_01_SECT_04_CMD.MouseEnter, lblSUBMENU_05_01_SECT_05_CMD.MouseEnter
         Dim lblSELECTED As Label
         lblSELECTED = sender
         ' On labels (Tag 46) darken from Gray to DimGray; off labels lighten from DarkGray to
@@ -284,7 +284,7 @@ Partial Public Class vbPrincipale
         End If
     End Sub
 
-    Private Sub lblSUBMENU_05_01_SECT_xx_CMD_MouseLeave(sender As Object, e As EventArgs) Handles lblSUBMENU_05_01_SECT_01_CMD.MouseLeave, lblSUBMENU_05_01_SECT_02_CMD.MouseLeave, lblSUBMENU_05_01_SECT_03_CMD.MouseLeave, lblSUBMENU_05_01_SECT_04_CMD.MouseLeave
+    Private Sub lblSUBMENU_05_01_SECT_xx_CMD_MouseLeave(sender As Object, e As EventArgs) Handles lblSUBMENU_05_01_SECT_01_CMD.MouseLeave, lblSUBMENU_05_01_SECT_02_CMD.MouseLeave, lblSUBMENU_05_01_SECT_03_CMD.MouseLeave, lblSUBMENU_05_01_SECT_04_CMD.MouseLeave, lblSUBMENU_05_01_SECT_05_CMD.MouseLeave
         Dim lblSELECTED As Label
         lblSELECTED = sender
         If CInt(lblSELECTED.Tag) = 46 Then

@@ -394,9 +394,10 @@ Partial Public Class vbPrincipale
             SERIALE_Port_Open = False
             If (commRCQ.IsOpen) Then
 
+                ' The discards fail too (Input/output error) once the panel has gone.
+                On Error Resume Next
                 commRCQ.DiscardInBuffer()
                 commRCQ.DiscardOutBuffer()
-                On Error Resume Next
                 commRCQ.Dispose()
                 commRCQ.Close()
 

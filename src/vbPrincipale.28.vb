@@ -236,19 +236,19 @@ Partial Public Class vbPrincipale
     Private Sub lblSUBMENU_06_01_08_CMD_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_06_01_08_CMD.Click
         ' The address opened is whatever string 94 put in the label. Changing that string changes
         ' where the mail goes.
-        System.Diagnostics.Process.Start("mailto:" & lblSUBMENU_06_01_08_CMD.Text)
+        INTERFACE_Apri_Collegamento("mailto:" & lblSUBMENU_06_01_08_CMD.Text)
     End Sub
 
     Private Sub lblSUBMENU_06_01_09_CMD_Click(sender As Object, e As EventArgs) Handles lblSUBMENU_06_01_09_CMD.Click
-        System.Diagnostics.Process.Start(lblSUBMENU_06_01_09_CMD.Text)
+        INTERFACE_Apri_Collegamento(lblSUBMENU_06_01_09_CMD.Text)
     End Sub
 
     Private Sub pictSUBMENU_06_01_Click(sender As Object, e As EventArgs) Handles pictSUBMENU_06_01.Click
-        System.Diagnostics.Process.Start("https://www.facebook.com/examplecompany/")
+        INTERFACE_Apri_Collegamento("https://www.facebook.com/examplecompany/")
     End Sub
 
     Private Sub pictSUBMENU_06_02_Click(sender As Object, e As EventArgs) Handles pictSUBMENU_06_02.Click
-        System.Diagnostics.Process.Start("https://www.linkedin.com/company/example-company/")
+        INTERFACE_Apri_Collegamento("https://www.linkedin.com/company/example-company/")
     End Sub
 
     Private Sub pictSUBMENU_06_03_Click(sender As Object, e As EventArgs) Handles pictSUBMENU_06_03.Click
@@ -267,10 +267,22 @@ Partial Public Class vbPrincipale
             End If
 
             pictSUBMENU_06_03.Cursor = Cursors.Hand
-            System.Diagnostics.Process.Start(DirectoryLavoro & "\" & "ZVL622_00.pdf")
+            INTERFACE_Apri_Collegamento(DirectoryLavoro & "\" & "ZVL622_00.pdf")
         Catch ex As Exception
             pictSUBMENU_06_03.Cursor = Cursors.Hand
             Exit Sub
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens an address (mail, web page or file) with the desktop's default program. Under Mono the
+    ''' shell start refuses addresses and documents, so they go to the desktop opener xdg-open.
+    ''' </summary>
+    Private Sub INTERFACE_Apri_Collegamento(ByVal Indirizzo As String)
+        Try
+            System.Diagnostics.Process.Start(Indirizzo)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", """" & Indirizzo & """")
         End Try
     End Sub
 

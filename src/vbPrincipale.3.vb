@@ -404,7 +404,9 @@ DISCARD_CONFIGFILE:
         panelSUBMENU_02.BackgroundImage = My.Resources.QUANOTIX_MPI_Sfondo_TIPO_04
         panelSUBMENU_02.Visible = False
         panelSUBMENU_02.Enabled = True
-        listSUBMENU_02_01_SECT_01_TextEdit.Parent = listSUBMENU_02_01_SECT_01
+        ' In the group box, not in the list: under Mono the list's item area covers the list's own children.
+        listSUBMENU_02_01_SECT_01_TextEdit.Parent = grbSUBMENU_02_01_SECT_01
+        listSUBMENU_02_01_SECT_01_TextEdit.BringToFront()
         listSUBMENU_02_01_SECT_01_TextEdit.ForeColor = Color.FromArgb(238, 118, 22)
         listSUBMENU_02_01_SECT_01_TextEdit.Margin = New Padding(0)
         listSUBMENU_02_01_SECT_01_TextEdit.Hide()

@@ -334,6 +334,9 @@ Partial Public Class vbPrincipale
                         'Se è andata a buon fine ....
                     Else
 
+                        'Disabilito il bottone principale.
+                        pictSUBMENU_02.Enabled = False
+
                         'Abilito la selezione multipla degli utenti.
                         listSUBMENU_02_01_SECT_01.MultiSelect = True
 

@@ -1616,6 +1616,7 @@ Partial Class vbPrincipale
         Me.grbSUBMENU_05_02_SECT_03.Dock = System.Windows.Forms.DockStyle.Fill
         Me.listSUBMENU_05_02_SECT_01.Dock = System.Windows.Forms.DockStyle.Fill
         Me.listSUBMENU_05_02_SECT_01.FullRowSelect = True
+        Me.listSUBMENU_05_02_SECT_01.MultiSelect = False
         Me.listSUBMENU_05_02_SECT_01.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
         Me.listSUBMENU_05_02_SECT_01.View = System.Windows.Forms.View.Details
         Me.tblSUBMENU_05_02_SECT_02.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1756,6 +1757,7 @@ Partial Class vbPrincipale
         Me.grbSUBMENU_05_03_SECT_03.Dock = System.Windows.Forms.DockStyle.Fill
         Me.listSUBMENU_05_03_SECT_01.Dock = System.Windows.Forms.DockStyle.Fill
         Me.listSUBMENU_05_03_SECT_01.FullRowSelect = True
+        Me.listSUBMENU_05_03_SECT_01.MultiSelect = False
         Me.listSUBMENU_05_03_SECT_01.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
         Me.listSUBMENU_05_03_SECT_01.View = System.Windows.Forms.View.Details
         Me.grbSUBMENU_05_03_SECT_02_ALBA.Bounds = New System.Drawing.Rectangle(8, 22, 170, 135)

@@ -41,8 +41,8 @@ Module Pannello
     Private Orologio As TimeSpan = TimeSpan.Zero
     Private Stato As IO.FileStream = Nothing
 
-    Private Function Flash(Settore As Integer) As Integer
-        Return MEM_FLASH + Settore * SETTORE
+    Private Function Flash(Numero As Integer) As Integer
+        Return MEM_FLASH + Numero * SETTORE
     End Function
 
     ''' <summary>Writes a changed range of the memory to the --state file, if there is one.</summary>

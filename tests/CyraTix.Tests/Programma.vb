@@ -155,12 +155,18 @@ Public Class Programma
         Return Nothing
     End Function
 
-    ''' <summary>Closes the main window as the user does (fade out, then the program exits), once the
-    ''' dialogs still open or fading out have gone.</summary>
+    ''' <summary>Closes the dialogs still open, then the main window as the user does (fade out, then the
+    ''' program exits).</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         If Principale Is Nothing OrElse Not Filo.IsAlive Then Return
         Try
-            Attendi(Function() Application.OpenForms.Count = 1, 30, "the dialogs to close")
+            ' Those a test left open are closed, newest first: while the program's thread is in a
+            ' modal loop the main window does not close, and at exit Mono's abort of that thread ends in
+            ' the program's crash message, which keeps the process from ending.
+            Attendi(Function()
+                        Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Principale)?.Close()
+                        Return Application.OpenForms.Count = 1
+                    End Function, 30, "the dialogs to close")
         Catch ex As Exception
             ' Closed all the same.
         End Try
