@@ -27,4 +27,21 @@ Public Class AvvioTests
         Assert.Equal(3, P.Leggi(Function() CyraTix.CICLO_Task_CODE))
     End Sub
 
+    <Fact>
+    Public Sub Bandiere_RiscrivonoLeDidascalie()
+        Dim F = P.Principale
+        Dim Bandiere = {F.pictFLAG_ITA, F.pictFLAG_ENG, F.pictFLAG_FRA, F.pictFLAG_DEU, F.pictFLAG_SPA, F.pictFLAG_OLA}
+        Dim Iniziale As Integer = P.Leggi(Function() CyraTix.STRING_Lingua_CONFIG)
+        Try
+            For Each lingua In Enumerable.Range(0, 6)
+                P.Esegui(Sub() Programma.Clicca(Bandiere(lingua)))
+                ' The first caption and the last one INTERFACE_Aggiorna_Stringhe rewrites, in the flag's language.
+                Assert.Equal({CyraTix.STRING_Map_SISTEMA(lingua)(15).Remove(0, 21), CyraTix.STRING_Map_SISTEMA(lingua)(P.Leggi(Function() CInt(F.lblSUBMENU_XX_PINDIS_CMD_02.Tag))).Remove(0, 21)},
+                             P.Leggi(Function() {F.lblMENU_01.Text, F.lblSUBMENU_XX_PINDIS_CMD_02.Text}))
+            Next
+        Finally
+            P.Esegui(Sub() Programma.Clicca(Bandiere(Iniziale)))
+        End Try
+    End Sub
+
 End Class
