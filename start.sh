@@ -5,7 +5,7 @@
 # panel stand-in on the pseudo-terminal /tmp/ttyPANEL (stubs/panel/panel-up.sh), points
 # WMI at it, runs the program under $DISPLAY (or xvfb-run when $DISPLAY is empty) and stops the
 # panel stand-in when the program exits.
-# Panel options: --events N, --backup, --update, --version V, --state FILE.
+# Panel options: --events N, --live S, --backup, --update, --version V, --state FILE.
 set -e
 ROOT=$(cd "$(dirname "$0")" && pwd)
 if [ $# -gt 0 ]; then
@@ -25,8 +25,6 @@ trap 'kill $(cat "$LINK.pid") 2>/dev/null; rm -f "$LINK.pid"' EXIT
 export LD_PRELOAD=$PRELOAD
 export WMI_SERIAL_PORTS="$LINK=USB\\VID_26BC&PID_000F\\0001"
 export MONO_IOMAP=all
-# The program keeps its files in Documents/Quanotix/Multi Protocol Interface (the Windows installer makes it).
-mkdir -p "$HOME/Quanotix/Multi Protocol Interface"
 
 if [ -n "$DISPLAY" ]; then
     mono "$EXE"

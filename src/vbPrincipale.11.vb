@@ -658,7 +658,7 @@ Partial Public Class vbPrincipale
         '-	CONTROLLO GESTIONALE IN CARICAMENTO CODICI DA INTERFACCIA	-----------------------------
         If (Not (ctrlSYSTEM.Get(5))) Then
 
-            ' PROSPETTO_03_GESTIONE is raised while the boxes are filled from code. Changes made
+            ' Flag 5 of ctrlSYSTEM is raised while the boxes are filled from code. Changes made
             ' then are not written back into the service bytes.
             Dim dato_App As UInteger
             Dim dato_BOX As System.Windows.Forms.TextBox = DirectCast(sender, System.Windows.Forms.TextBox)

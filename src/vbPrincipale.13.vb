@@ -22,7 +22,7 @@ Partial Public Class vbPrincipale
             listSUBMENU_03_01_SECT_02_TextEdit.MaxLength = 16
             ' The editor is laid over the clicked cell taken from listSUBMENU_03_01_SECT_02_Info,
             ' which must already hold the hit subitem.
-            listSUBMENU_03_01_SECT_02_TextEdit.Bounds = listSUBMENU_03_01_SECT_02_Info.SubItem.Bounds
+            listSUBMENU_03_01_SECT_02_TextEdit.Bounds = grbSUBMENU_03_01_SECT_02.RectangleToClient(listSUBMENU_03_01_SECT_02.RectangleToScreen(listSUBMENU_03_01_SECT_02_Info.SubItem.Bounds))
             listSUBMENU_03_01_SECT_02_TextEdit.Text = listSUBMENU_03_01_SECT_02_Info.SubItem.Text
             listSUBMENU_03_01_SECT_02_TextEdit.Focus()
             listSUBMENU_03_01_SECT_02_TextEdit.Show()

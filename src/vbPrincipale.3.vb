@@ -414,7 +414,9 @@ DISCARD_CONFIGFILE:
         panelSUBMENU_03.BackgroundImage = My.Resources.QUANOTIX_MPI_Sfondo_TIPO_02
         panelSUBMENU_03.Visible = False
         panelSUBMENU_03.Enabled = True
-        listSUBMENU_03_01_SECT_02_TextEdit.Parent = listSUBMENU_03_01_SECT_02
+        ' In the group box, as the screen 02 editor above.
+        listSUBMENU_03_01_SECT_02_TextEdit.Parent = grbSUBMENU_03_01_SECT_02
+        listSUBMENU_03_01_SECT_02_TextEdit.BringToFront()
         listSUBMENU_03_01_SECT_02_TextEdit.ForeColor = Color.FromArgb(238, 118, 22)
         listSUBMENU_03_01_SECT_02_TextEdit.Margin = New Padding(0)
         listSUBMENU_03_01_SECT_02_TextEdit.Hide()

@@ -10,6 +10,7 @@
 '
 ' Options:
 '   --events N      N stored events (access events of the S500 codes in memory)
+'   --live S        one more access event every S seconds while the program is connected
 '   --backup        status byte 6 = 145, the board asks for a firmware backup
 '   --update        status byte 6 = 146, the board asks for a firmware update
 '   --version V     firmware version in reply byte 3 (default 0x23, "v2.3"); 0xNN or decimal
@@ -40,6 +41,7 @@ Module Pannello
     Private Richiesta As Byte = 0
     Private Orologio As TimeSpan = TimeSpan.Zero
     Private Stato As IO.FileStream = Nothing
+    Private Vivo As Integer = 0, Prossimo As DateTime
 
     Private Function Flash(Numero As Integer) As Integer
         Return MEM_FLASH + Numero * SETTORE
@@ -77,8 +79,9 @@ Module Pannello
         Next
     End Sub
 
-    ''' <summary>N access events, one every 17 minutes up to now, for the S500 codes in memory.</summary>
-    Private Sub Crea_EVENTI(Numero As Integer)
+    ''' <summary>N access events, one every 17 minutes up to now, for the S500 codes in memory;
+    ''' those before Primo are kept.</summary>
+    Private Sub Crea_EVENTI(Numero As Integer, Optional Primo As Integer = 0)
         Dim Codici As New List(Of UInteger)
         For u As Integer = 0 To 999
             Dim Codice As UInteger = BitConverter.ToUInt32(Memoria, MEM_S500 + u * 8)
@@ -86,7 +89,7 @@ Module Pannello
         Next
         If Codici.Count = 0 Then Codici.AddRange({100001UI, 100002UI, 100003UI})
         Numero = Math.Min(Numero, 86016)
-        For i As Integer = 0 To Numero - 1
+        For i As Integer = Primo To Numero - 1
             Dim Evento As Integer = Flash(135) + i * 16
             Dim Quando As DateTime = Now.AddMinutes(-17 * (Numero - i))
             Array.Clear(Memoria, Evento, 16)
@@ -202,6 +205,13 @@ Module Pannello
                         If RX(8) = &H63 Or RX(8) = &H64 Then Richiesta = 0
                 End Select
         End Select
+
+        If Vivo > 0 AndAlso Now >= Prossimo Then
+            Prossimo = Now.AddSeconds(Vivo)
+            Dim Memorizzati As Integer = BitConverter.ToInt32(Memoria, MEM_EVENTI)
+            Crea_EVENTI(Memorizzati + 1, Memorizzati)
+            Salva(0, Memoria.Length)
+        End If
 
         ' ---- STATUS ----
         Dim Ora As DateTime = Now + Orologio
@@ -320,6 +330,7 @@ Module Pannello
             While a < Argomenti.Length
                 Select Case Argomenti(a)
                     Case "--events" : a += 1 : Eventi = CInt(Argomenti(a))
+                    Case "--live" : a += 1 : Vivo = CInt(Argomenti(a))
                     Case "--backup" : Richiesta = 145
                     Case "--update" : Richiesta = 146
                     Case "--version"
@@ -331,7 +342,7 @@ Module Pannello
                 a += 1
             End While
         Catch ex As Exception
-            Console.Error.WriteLine("usage: Panel.exe [--events N] [--backup|--update] [--version V] [--state FILE]")
+            Console.Error.WriteLine("usage: Panel.exe [--events N] [--live S] [--backup|--update] [--version V] [--state FILE]")
             Return 2
         End Try
 

@@ -6,7 +6,7 @@
 # <pty-link>.pid (kill it to stop the stand-in) and its messages to <pty-link>.log, waits for
 # the link and prints the path of the preload library that the program's mono process needs in
 # LD_PRELOAD to open the pty.
-# Panel options: --events N, --backup, --update, --version V, --state FILE (see Panel.vb).
+# Panel options: --events N, --live S, --backup, --update, --version V, --state FILE (see Panel.vb).
 set -e
 HERE=$(cd "$(dirname "$0")" && pwd)
 LINK=$1
