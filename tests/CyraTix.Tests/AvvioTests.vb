@@ -67,6 +67,17 @@ Public Class AvvioTests
     End Sub
 
     <Fact>
+    Public Sub Chiusura_ChiudeLaPortaSfumaEdEsce()
+        MenuPrincipale(P)
+        ' Closing stops the worker and the port at once, then the window fades out to 0 and the program exits.
+        Assert.Equal({False, False, True}, P.Chiudi(Function() {CyraTix.commRCQ.IsOpen, CyraTix.SERIALE_Port_Open, F.Visible}))
+        Assert.Equal({0D, 0R}, {F.My_Opacity, F.Opacity})
+        ' The next tests need the program: it starts again as before and finds the panel.
+        P.Parti()
+        MenuPrincipale(P)
+    End Sub
+
+    <Fact>
     Public Sub Bandiere_RiscrivonoLeDidascalie()
         MenuPrincipale(P)
         Dim Bandiere = {F.pictFLAG_ITA, F.pictFLAG_ENG, F.pictFLAG_FRA, F.pictFLAG_DEU, F.pictFLAG_SPA, F.pictFLAG_OLA}

@@ -23,10 +23,17 @@ Public Class Programma
     ''' the fade in had just ended, before the program looked for a panel; Nothing if the main menu was
     ''' not showing then.</summary>
     Public MenuAvvio As Boolean()
-    Private ReadOnly Filo As Thread
+    Private Filo As Thread
     Private Errore As Exception
 
     Public Sub New()
+        Parti()
+    End Sub
+
+    ''' <summary>Starts the program (again, once a test has closed it) and waits for its main window.</summary>
+    Public Sub Parti()
+        Principale = Nothing
+        Errore = Nothing
         Filo = New Thread(Sub()
                               Try
                                   Call New CyraTix.My.MyApplication().Run(New String() {})
@@ -124,6 +131,31 @@ Public Class Programma
         Return testo
     End Function
 
+    ''' <summary>Answers the message as RispondiMessaggio does, then waits until it has faded out: a
+    ''' message shown while the last one still fades out would close with it.</summary>
+    Public Function Rispondi(comando As String, Optional secondi As Integer = 30) As String
+        Rispondi = RispondiMessaggio(comando, secondi)
+        Attendi(Function() Not Application.OpenForms.OfType(Of CyraTix.vbMessage)().Any(Function(m) m.Visible), 30, "the message to close")
+    End Function
+
+    ''' <summary>Clicks a command that asks questions, answers them in turn and returns their texts.</summary>
+    Public Function Chiedi(comando As Control, ParamArray risposte As String()) As String()
+        Avvia(Sub() Clicca(comando))
+        Return risposte.Select(Function(r) Rispondi(r, 300)).ToArray()
+    End Function
+
+    ''' <summary>Raises an event through the control's own On... method, as Windows Forms does.</summary>
+    Public Shared Sub Evento(controllo As Control, metodo As String, e As EventArgs)
+        GetType(Control).GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(controllo, {e})
+    End Sub
+
+    ''' <summary>Key typed in a box: True when the program's KeyPress handlers refuse it.</summary>
+    Public Shared Function Tasto(casella As TextBox, c As Char) As Boolean
+        Dim e As New KeyPressEventArgs(c)
+        Evento(casella, "OnKeyPress", e)
+        Return e.Handled
+    End Function
+
     ''' <summary>Waits for the Open or Save file dialog (under Mono a managed form), types percorso as the
     ''' file name and presses Open/Save, or Cancel when percorso is Nothing. Returns the dialog's title.</summary>
     Public Function RispondiFile(percorso As String, Optional secondi As Integer = 30) As String
@@ -153,6 +185,17 @@ Public Class Programma
             tipo = tipo.BaseType
         Loop
         Return Nothing
+    End Function
+
+    ''' <summary>Closes the main window as the user does, with codice run on the UI thread straight after
+    ''' the close; returns codice's result once the program has ended (fade out, then Application.Exit),
+    ''' or throws if it is still running after 30 s.</summary>
+    Public Function Chiudi(Of T)(codice As Func(Of T)) As T
+        Chiudi = Leggi(Function()
+                           Principale.Close()
+                           Return codice()
+                       End Function)
+        If Not Filo.Join(30000) Then Throw New TimeoutException("The program did not end")
     End Function
 
     ''' <summary>Closes the dialogs still open, then the main window as the user does (fade out, then the

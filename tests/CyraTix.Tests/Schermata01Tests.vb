@@ -43,9 +43,11 @@ Public Class Schermata01Tests
         P.Esegui(Sub() AddHandler voce.ForeColorChanged, Registra)
         P.Avvia(Sub() Programma.Clicca(voce))
         If conferma <> 0 Then Assert.Equal(Testo(conferma), P.RispondiMessaggio("YES"))
-        P.Attendi(Function() Colori.Count >= 2, 20, "the flash")
+        Dim Arancio As Integer = Drawing.Color.FromArgb(238, 118, 22).ToArgb()
+        P.Attendi(Function() Colori.Contains(Arancio) AndAlso Colori.Last() = Drawing.Color.DarkGray.ToArgb(), 20, "the flash")
         P.Esegui(Sub() RemoveHandler voce.ForeColorChanged, Registra)
-        Assert.Equal({Drawing.Color.FromArgb(238, 118, 22).ToArgb(), Drawing.Color.DarkGray.ToArgb()}, Colori)
+        ' Hover colours come first when the X pointer happens to rest where the label is shown.
+        Assert.Equal({Arancio, Drawing.Color.DarkGray.ToArgb()}, Colori.SkipWhile(Function(c) c <> Arancio))
     End Sub
 
     <Fact>
@@ -155,6 +157,12 @@ Public Class Schermata01Tests
     Public Sub RiavviaInterfaccia()
         Apri(4)
         Lampeggia(F.lblSUBMENU_01_04_SECT_03_01)
+    End Sub
+
+    <Fact>
+    Public Sub RiavviaBluetooth()
+        Apri(4)
+        Lampeggia(F.lblSUBMENU_01_04_SECT_03_02)
     End Sub
 
     <Fact>

@@ -89,6 +89,21 @@ Public Class Schermata04Tests
     End Sub
 
     <Fact>
+    Public Sub UltimoEvento_SegueUnEventoNuovo()
+        Try
+            ' The stand-in logs one more event every 5 s; the PAIR tick shows each as the last one.
+            RiavviaPannello(P, "--live 5")
+            Apri()
+            Dim Numero As Integer = CInt(P.Leggi(Function() F.lblSUBMENU_04_01_SECT_01_01_VAL.Text))
+            P.Attendi(Function() F.listSUBMENU_04_01_SECT_04.VirtualListSize = 1 AndAlso CInt(F.listSUBMENU_04_01_SECT_04.Items(0).Text) > Numero, 30, "a new last event")
+            Dim Ultimo = Riga(F.listSUBMENU_04_01_SECT_04, 0)
+            Assert.Equal({"S500", P.Leggi(Function() F.lblSUBMENU_04_01_SECT_01_01_VAL.Text)}, {Ultimo(5), Ultimo(0)})
+        Finally
+            RiavviaPannello(P, "")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Esporta_ListaEventiInCsv()
         Dim Percorso As String = IO.Path.Combine(IO.Path.GetTempPath(), "eventi-" & Guid.NewGuid().ToString("N") & ".csv")
         Apri()
