@@ -39,7 +39,9 @@ Public Class AvvioTests
     <Fact>
     Public Sub Avvio_PannelloConnesso_RigaDiStato()
         P.AttendiPannello(180)
-        Assert.Equal({Environment.GetEnvironmentVariable("PANEL_LINK"), "v2.3"}, P.Leggi(Function() {F.lblINFO_Port.Text, F.lblINFO_Version.Text}))
+        ' The version shares its label with the progress of a full read ("100 %") until the next PAIR tick.
+        P.Attendi(Function() F.lblINFO_Version.Text = "v2.3", 10, "the panel's version")
+        Assert.Equal(Environment.GetEnvironmentVariable("PANEL_LINK"), P.Leggi(Function() F.lblINFO_Port.Text))
         ' The panel's clock, refreshed on every PAIR tick; the stand-in keeps the PC's time.
         P.Attendi(Function() F.lblINFO_Time.Text = Date.Now.ToString("HH:mm - dd/MM/yyyy"), 10, "the panel's time")
     End Sub

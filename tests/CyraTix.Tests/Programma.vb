@@ -131,11 +131,11 @@ Public Class Programma
         Return testo
     End Function
 
-    ''' <summary>Answers the message as RispondiMessaggio does, then waits until it has faded out: a
-    ''' message shown while the last one still fades out would close with it.</summary>
+    ''' <summary>Answers the message as RispondiMessaggio does, then waits until it has faded out (the
+    ''' next message may already show): one shown while the last still fades out would close with it.</summary>
     Public Function Rispondi(comando As String, Optional secondi As Integer = 30) As String
         Rispondi = RispondiMessaggio(comando, secondi)
-        Attendi(Function() Not Application.OpenForms.OfType(Of CyraTix.vbMessage)().Any(Function(m) m.Visible), 30, "the message to close")
+        Attendi(Function() Application.OpenForms.OfType(Of CyraTix.vbMessage)().All(Function(m) Not m.Visible OrElse Not m.Form_Closing), 30, "the message to close")
     End Function
 
     ''' <summary>Clicks a command that asks questions, answers them in turn and returns their texts.</summary>

@@ -44,10 +44,10 @@ Public Class Schermata01Tests
         P.Avvia(Sub() Programma.Clicca(voce))
         If conferma <> 0 Then Assert.Equal(Testo(conferma), P.RispondiMessaggio("YES"))
         Dim Arancio As Integer = Drawing.Color.FromArgb(238, 118, 22).ToArgb()
-        P.Attendi(Function() Colori.Contains(Arancio) AndAlso Colori.Last() = Drawing.Color.DarkGray.ToArgb(), 20, "the flash")
+        P.Attendi(Function() Colori.SkipWhile(Function(c) c <> Arancio).Count() >= 2, 20, "the flash")
         P.Esegui(Sub() RemoveHandler voce.ForeColorChanged, Registra)
-        ' Hover colours come first when the X pointer happens to rest where the label is shown.
-        Assert.Equal({Arancio, Drawing.Color.DarkGray.ToArgb()}, Colori.SkipWhile(Function(c) c <> Arancio))
+        ' Hover colours come before and after when the X pointer happens to rest where the label is shown.
+        Assert.Equal({Arancio, Drawing.Color.DarkGray.ToArgb()}, Colori.SkipWhile(Function(c) c <> Arancio).Take(2))
     End Sub
 
     <Fact>

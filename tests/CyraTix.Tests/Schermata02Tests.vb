@@ -169,7 +169,7 @@ Public Class Schermata02Tests
                                                                                                   Return {m.lblMESSAGE_CMD_YES, m.lblMESSAGE_CMD_OK, m.lblMESSAGE_CMD_NO}.Where(Function(c) c.Visible).Select(Function(c) c.Text).ToArray()
                                                                                               End Function))
         Assert.Equal(F.INTERFACE_CaricaStringa(295), P.Rispondi("NO"))
-        Assert.Equal({2, 1}, P.Leggi(Function() {CInt(CyraTix.MESSAGE_Response), Application.OpenForms.Count}))
+        Assert.Equal({2, 1}, P.Leggi(Function() {CInt(CyraTix.MESSAGE_Response), Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Visible)}))
     End Sub
 
 #End Region
