@@ -221,9 +221,9 @@ Partial Public Class vbPrincipale
     '>>>>> ROUTINE INIZIALIZZAZIONE - SUBMENU_05 (EVENTO) <<<<<
     Private Sub pictSUBMENU_05_Click(sender As Object, e As EventArgs) _
     Handles pictSUBMENU_05.Click
-        ' While the users list has MultiSelect on, navigation away is blocked. Every menu handler
-        ' here checks the same flag.
-        If listSUBMENU_05_02_SECT_01.MultiSelect = True Then Exit Sub
+        ' While the users or the channels list has MultiSelect on (edit mode), navigation away is
+        ' blocked. Every menu handler here checks the same flags.
+        If listSUBMENU_05_02_SECT_01.MultiSelect = True Or listSUBMENU_05_03_SECT_01.MultiSelect = True Then Exit Sub
         panelSUBMENU_05_01.Visible = False
         panelSUBMENU_05_02.Visible = False
         panelSUBMENU_05_03.Visible = False
@@ -233,7 +233,7 @@ Partial Public Class vbPrincipale
     '>>>>> ROUTINE INIZIALIZZAZIONE - SUBMENU_05_MENU (EVENTO)<<<<<
     Private Sub lblSUBMENU_05_MENU_01_Click(sender As Object, e As EventArgs) _
     Handles lblSUBMENU_05_MENU_01.Click
-        If listSUBMENU_05_02_SECT_01.MultiSelect = True Then Exit Sub
+        If listSUBMENU_05_02_SECT_01.MultiSelect = True Or listSUBMENU_05_03_SECT_01.MultiSelect = True Then Exit Sub
         ' Only a menu label still at the Transparent back color set during initialization responds
         ' to a click.
         If lblSUBMENU_05_MENU_01.BackColor <> Color.Transparent Then Exit Sub
@@ -246,7 +246,7 @@ Partial Public Class vbPrincipale
     '>>>>> ROUTINE INIZIALIZZAZIONE - SUBMENU_05_MENU (EVENTO)<<<<<
     Private Sub lblSUBMENU_05_MENU_02_Click(sender As Object, e As EventArgs) _
     Handles lblSUBMENU_05_MENU_02.Click
-        If listSUBMENU_05_02_SECT_01.MultiSelect = True Then Exit Sub
+        If listSUBMENU_05_02_SECT_01.MultiSelect = True Or listSUBMENU_05_03_SECT_01.MultiSelect = True Then Exit Sub
         If lblSUBMENU_05_MENU_02.BackColor <> Color.Transparent Then Exit Sub
         INTERFACE_Inizializza_SUBMENU_05_02()
         panelSUBMENU_05_01.Visible = False
@@ -257,7 +257,7 @@ Partial Public Class vbPrincipale
     '>>>>> ROUTINE INIZIALIZZAZIONE - SUBMENU_05_MENU (EVENTO)<<<<<
     Private Sub lblSUBMENU_05_MENU_03_Click(sender As Object, e As EventArgs) _
     Handles lblSUBMENU_05_MENU_03.Click
-        If listSUBMENU_05_02_SECT_01.MultiSelect = True Then Exit Sub
+        If listSUBMENU_05_02_SECT_01.MultiSelect = True Or listSUBMENU_05_03_SECT_01.MultiSelect = True Then Exit Sub
         If lblSUBMENU_05_MENU_03.BackColor <> Color.Transparent Then Exit Sub
         INTERFACE_Inizializza_SUBMENU_05_03()
         panelSUBMENU_05_01.Visible = False

@@ -90,6 +90,9 @@ Public Class Schermata05Tests
         Assert.Equal({"140", "141", "26", "25"}, P.Leggi(Function() {F.lblSUBMENU_05_COMANDI_01.Tag, F.lblSUBMENU_05_COMANDI_02.Tag, F.lblSUBMENU_05_COMANDI_04.Tag, F.lblSUBMENU_05_COMANDI_05.Tag}.Select(Function(t) CStr(t)).ToArray()))
         Assert.False(P.Leggi(Function() F.lblSUBMENU_05_COMANDI_03.Visible OrElse F.pictSUBMENU_05.Enabled))
         Assert.True(P.Leggi(Function() Lista(scheda).MultiSelect AndAlso C("lblSUBMENU_05_0{0}_SECT_03_CMD_01", scheda).Enabled))
+        ' The other tabs don't leave an edit.
+        P.Esegui(Sub() Programma.Clicca(F.lblSUBMENU_05_MENU_01))
+        Assert.True(P.Leggi(Function() C("panelSUBMENU_05_0{0}", scheda).Visible))
         Annulla()
     End Sub
 
