@@ -205,4 +205,35 @@ Friend Module Navigazione
         P.Attendi(Function() P.Principale.lblINFO_Port.Text <> "?", 60, "the program to open the port again")
     End Sub
 
+    ''' <summary>Texts of the row of a code list (screens 02 and 03) whose code, in the third column, is codice; Nothing if none.</summary>
+    Function RigaDelCodice(P As Programma, lista As ListView, codice As String) As String()
+        Return P.Leggi(Function()
+                           For i As Integer = 0 To 999
+                               Dim r As ListViewItem = lista.Items(i)
+                               If r.SubItems(2).Text = codice Then Return r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
+                           Next
+                           Return Nothing
+                       End Function)
+    End Function
+
+    Sub SelezionaCodici(P As Programma, lista As ListView, ParamArray codici As String())
+        P.Esegui(Sub()
+                     lista.SelectedIndices.Clear()
+                     For Each codice As String In codici
+                         lista.SelectedIndices.Add(Enumerable.Range(0, 1000).First(Function(n) lista.Items(n).SubItems(2).Text = codice))
+                     Next
+                     lista.Items(lista.SelectedIndices(0)).EnsureVisible()
+                 End Sub)
+    End Sub
+
+    ''' <summary>A mouse event on a code list in the middle of column colonna of codice's row, to run on the UI thread.</summary>
+    Function MouseSulCodice(lista As ListView, metodo As String, codice As String, colonna As Integer, tasto As MouseButtons, clic As Integer) As Action
+        Return Sub()
+                   Dim i As Integer = Enumerable.Range(0, 1000).First(Function(n) lista.Items(n).SubItems(2).Text = codice)
+                   Dim x As Integer = Enumerable.Range(0, colonna).Sum(Function(c) lista.Columns(c).Width) + lista.Columns(colonna).Width \ 2
+                   Dim y As Integer = lista.Items(i).Bounds.Top + lista.Items(i).Bounds.Height \ 2
+                   Programma.Evento(lista, metodo, New MouseEventArgs(tasto, clic, x, y, 0))
+               End Sub
+    End Function
+
 End Module

@@ -107,6 +107,11 @@ Public Class Programma
         End Try
     End Sub
 
+    ''' <summary>The main form's control of that name.</summary>
+    Public Function Controllo(nome As String) As Control
+        Return DirectCast(GetType(CyraTix.vbPrincipale).GetProperty(nome, CAMPI).GetValue(Principale), Control)
+    End Function
+
     ''' <summary>Clicks a control as the user does: its Click handlers run.</summary>
     Public Shared Sub Clicca(controllo As Control)
         GetType(Control).GetMethod("OnClick", CAMPI).Invoke(controllo, {EventArgs.Empty})

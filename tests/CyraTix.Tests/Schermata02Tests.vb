@@ -211,13 +211,7 @@ Public Class Schermata02Tests
         P.AttendiPannello(120)
         P.Attendi(Function() F.pictMENU_02.Cursor = Cursors.Hand, 120, "the menu to unlock")
         If P.Leggi(Function() F.panelSUBMENU_02.Visible AndAlso CInt(Comando(4).Tag) = 26) Then Annulla()
-        P.Esegui(Sub()
-                     Dim schermate As Control() = {F.panelSUBMENU_01, F.panelSUBMENU_02, F.panelSUBMENU_03, F.panelSUBMENU_04, F.panelSUBMENU_05, F.panelSUBMENU_06}
-                     Dim frecce As Control() = {F.pictSUBMENU_01, F.pictSUBMENU_02, F.pictSUBMENU_03, F.pictSUBMENU_04, F.pictSUBMENU_05, F.pictSUBMENU_06}
-                     For n As Integer = 0 To 5
-                         If schermate(n).Visible Then Programma.Clicca(frecce(n))
-                     Next
-                 End Sub)
+        MenuPrincipale(P)
         Assert.True(P.Leggi(Function() F.panelMENU.Visible))
     End Sub
 
@@ -272,35 +266,16 @@ Public Class Schermata02Tests
                  End Sub)
     End Sub
 
-    ''' <summary>Texts of the list row holding codice, or Nothing.</summary>
     Private Function Riga(codice As String) As String()
-        Return P.Leggi(Function()
-                           For i As Integer = 0 To 999
-                               Dim r As ListViewItem = F.listSUBMENU_02_01_SECT_01.Items(i)
-                               If r.SubItems(2).Text = codice Then Return r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
-                           Next
-                           Return Nothing
-                       End Function)
+        Return RigaDelCodice(P, F.listSUBMENU_02_01_SECT_01, codice)
     End Function
 
     Private Sub Seleziona(codice As String)
-        P.Esegui(Sub()
-                     Dim i As Integer = Enumerable.Range(0, 1000).First(Function(n) F.listSUBMENU_02_01_SECT_01.Items(n).SubItems(2).Text = codice)
-                     F.listSUBMENU_02_01_SECT_01.SelectedIndices.Clear()
-                     F.listSUBMENU_02_01_SECT_01.SelectedIndices.Add(i)
-                     F.listSUBMENU_02_01_SECT_01.Items(i).EnsureVisible()
-                 End Sub)
+        SelezionaCodici(P, F.listSUBMENU_02_01_SECT_01, codice)
     End Sub
 
-    ''' <summary>Raises a mouse event on the list in the middle of column colonna of codice's row.</summary>
     Private Sub Mouse(metodo As String, codice As String, colonna As Integer, tasto As MouseButtons, clic As Integer)
-        P.Esegui(Sub()
-                     Dim lista As ListView = F.listSUBMENU_02_01_SECT_01
-                     Dim i As Integer = Enumerable.Range(0, 1000).First(Function(n) lista.Items(n).SubItems(2).Text = codice)
-                     Dim x As Integer = Enumerable.Range(0, colonna).Sum(Function(c) lista.Columns(c).Width) + lista.Columns(colonna).Width \ 2
-                     Dim y As Integer = lista.Items(i).Bounds.Top + lista.Items(i).Bounds.Height \ 2
-                     Programma.Evento(lista, metodo, New MouseEventArgs(tasto, clic, x, y, 0))
-                 End Sub)
+        P.Esegui(MouseSulCodice(F.listSUBMENU_02_01_SECT_01, metodo, codice, colonna, tasto, clic))
     End Sub
 
 

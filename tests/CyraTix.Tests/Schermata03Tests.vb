@@ -206,25 +206,14 @@ Public Class Schermata03Tests
     Private Sub Apri()
         If P.Leggi(Function() F.panelSUBMENU_03.Visible AndAlso F.panelSUBMENU_03.Enabled AndAlso CInt(Comando(4).Tag) = 26) Then Annulla()
         If Not P.Leggi(Function() F.panelSUBMENU_03.Visible AndAlso F.panelSUBMENU_03.Enabled) Then
-            P.AttendiPannello(120)
-            P.Attendi(Function() F.pictMENU_03.Cursor = Cursors.Hand, 120, "the menu to unlock")
-            P.Esegui(Sub()
-                         For Each n As String In {"01", "02", "04", "05", "06"}
-                             If Controllo("panelSUBMENU_" & n).Visible Then Programma.Clicca(Controllo("pictSUBMENU_" & n))
-                         Next
-                     End Sub)
+            MenuPrincipale(P)
             Clicca(F.pictMENU_03)
         End If
         Assert.True(P.Leggi(Function() F.panelSUBMENU_03_01.Visible))
     End Sub
 
     Private Function Comando(n As Integer) As Label
-        Return DirectCast(Controllo("lblSUBMENU_03_COMANDI_0" & n), Label)
-    End Function
-
-    ''' <summary>The form's control of that name.</summary>
-    Private Function Controllo(nome As String) As Control
-        Return DirectCast(GetType(CyraTix.vbPrincipale).GetProperty(nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(F), Control)
+        Return DirectCast(P.Controllo("lblSUBMENU_03_COMANDI_0" & n), Label)
     End Function
 
     Private Sub Clicca(controllo As Control)
@@ -241,7 +230,7 @@ Public Class Schermata03Tests
                      F.varSUBMENU_03_01_SECT_03_03.Text = quantita
                      F.varSUBMENU_03_01_SECT_03_04.Text = descrizione
                      For Each porta As Integer In porte
-                         Programma.Clicca(Controllo("varSUBMENU_03_01_SECT_03_0" & (porta + 4)))
+                         Programma.Clicca(P.Controllo("varSUBMENU_03_01_SECT_03_0" & (porta + 4)))
                      Next
                  End Sub)
         Return P.Chiedi(Comando(1), "OK")(0)
@@ -283,40 +272,20 @@ Public Class Schermata03Tests
 
     ''' <summary>Texts of the service code boxes CU0n.</summary>
     Private Function Servizio(ParamArray n As Integer()) As String()
-        Return P.Leggi(Function() n.Select(Function(i) Controllo("txtSUBMENU_03_01_SECT_01_0" & i).Text).ToArray())
+        Return P.Leggi(Function() n.Select(Function(i) P.Controllo("txtSUBMENU_03_01_SECT_01_0" & i).Text).ToArray())
     End Function
 
-    ''' <summary>Texts of the list row holding codice, or Nothing.</summary>
     Private Function Riga(codice As String) As String()
-        Return P.Leggi(Function()
-                           For i As Integer = 0 To 999
-                               Dim r As ListViewItem = F.listSUBMENU_03_01_SECT_02.Items(i)
-                               If r.SubItems(2).Text = codice Then Return r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
-                           Next
-                           Return Nothing
-                       End Function)
+        Return RigaDelCodice(P, F.listSUBMENU_03_01_SECT_02, codice)
     End Function
 
     Private Sub Seleziona(ParamArray codici As String())
-        P.Esegui(Sub()
-                     Dim lista As ListView = F.listSUBMENU_03_01_SECT_02
-                     lista.SelectedIndices.Clear()
-                     For Each codice As String In codici
-                         lista.SelectedIndices.Add(Enumerable.Range(0, 1000).First(Function(n) lista.Items(n).SubItems(2).Text = codice))
-                     Next
-                     lista.Items(lista.SelectedIndices(0)).EnsureVisible()
-                 End Sub)
+        SelezionaCodici(P, F.listSUBMENU_03_01_SECT_02, codici)
     End Sub
 
-    ''' <summary>A mouse event on the list in the middle of column colonna of codice's row, to run on the UI thread.</summary>
+    ''' <summary>A mouse event on the list, to run on the UI thread.</summary>
     Private Function Mouse(metodo As String, codice As String, colonna As Integer, tasto As MouseButtons, clic As Integer) As Action
-        Return Sub()
-                   Dim lista As ListView = F.listSUBMENU_03_01_SECT_02
-                   Dim i As Integer = Enumerable.Range(0, 1000).First(Function(n) lista.Items(n).SubItems(2).Text = codice)
-                   Dim x As Integer = Enumerable.Range(0, colonna).Sum(Function(c) lista.Columns(c).Width) + lista.Columns(colonna).Width \ 2
-                   Dim y As Integer = lista.Items(i).Bounds.Top + lista.Items(i).Bounds.Height \ 2
-                   Programma.Evento(lista, metodo, New MouseEventArgs(tasto, clic, x, y, 0))
-               End Sub
+        Return MouseSulCodice(F.listSUBMENU_03_01_SECT_02, metodo, codice, colonna, tasto, clic)
     End Function
 
 

@@ -263,10 +263,8 @@ Public Class Schermata05Tests
         P.Attendi(Function() F.pictMENU_05.Cursor = Cursors.Hand, 180, "the menu to unlock")
         ' An edit left open (DISCARD showing) blocks the way back: discard it first.
         If P.Leggi(Function() F.panelSUBMENU_05.Visible AndAlso CInt(F.lblSUBMENU_05_COMANDI_04.Tag) = 26) Then Annulla()
+        MenuPrincipale(P)
         P.Esegui(Sub()
-                     For n As Integer = 1 To 6
-                         If C("panelSUBMENU_0{0}", n).Visible Then Programma.Clicca(C("pictSUBMENU_0{0}", n))
-                     Next
                      Programma.Clicca(F.pictMENU_05)
                      Programma.Clicca(C("lblSUBMENU_05_MENU_0{0}", scheda))
                  End Sub)
@@ -319,7 +317,7 @@ Public Class Schermata05Tests
 
     ''' <summary>The form's control named nome, with {0} replaced by n.</summary>
     Private Function C(nome As String, n As Integer) As Object
-        Return F.GetType().GetProperty(String.Format(nome, n), CAMPI).GetValue(F)
+        Return P.Controllo(String.Format(nome, n))
     End Function
 
     ''' <summary>The first combo of section 2: CH A's output (USER), the dawn action (CHANNEL).</summary>

@@ -153,12 +153,7 @@ Public Class Schermata06PinTests
             Assert.True(P.Leggi(Function() F.RCQ500W00_Pin_VERIFY("0000") AndAlso F.RCQ500W00_PinTent_READ() AndAlso CyraTix.RCQ500W00_PIN_Tentativi = 5))
         Finally
             ' The reset also emptied the panel: a new stand-in as tests/run starts it, then a new connection.
-            Dim radice As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Programma).Assembly.Location), "..", "..", "..", "..", "..")
-            Using Riavvio = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(IO.Path.Combine(radice, "stubs", "panel", "panel-up.sh"), Environment.GetEnvironmentVariable("PANEL_LINK") & " --events 300") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Riavvio.StandardOutput.ReadToEnd()
-                Riavvio.WaitForExit()
-            End Using
-            P.Attendi(Function() CyraTix.CICLO_Task_CODE <> 3, 60, "the program to notice the new stand-in")
+            RiavviaPannello(P, "")
             AttendiSblocco()
         End Try
     End Sub
@@ -169,11 +164,6 @@ Public Class Schermata06PinTests
 
     Private Function S(n As Integer) As String
         Return F.INTERFACE_CaricaStringa(n)
-    End Function
-
-    ''' <summary>The form's control of that name.</summary>
-    Private Function Controllo(nome As String) As Control
-        Return DirectCast(GetType(CyraTix.vbPrincipale).GetProperty(nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(F), Control)
     End Function
 
     Private Sub Clicca(controllo As Control)
@@ -189,11 +179,7 @@ Public Class Schermata06PinTests
     ''' <summary>Back to the main menu once the panel is connected and the menu unlocked.</summary>
     Private Sub Menu()
         AttendiSblocco()
-        P.Esegui(Sub()
-                     For Each n As String In {"01", "02", "03", "04", "05", "06"}
-                         If Controllo("panelSUBMENU_" & n).Visible Then Programma.Clicca(Controllo("pictSUBMENU_" & n))
-                     Next
-                 End Sub)
+        MenuPrincipale(P)
         Assert.True(P.Leggi(Function() F.panelMENU.Visible))
     End Sub
 
@@ -209,7 +195,7 @@ Public Class Schermata06PinTests
     Private Sub Cifre(gruppo As String, cifre As String)
         P.Esegui(Sub()
                      For i As Integer = 0 To 3
-                         Programma.Evento(Controllo("txtSUBMENU_XX_" & gruppo & "_0" & (i + 1)), "OnKeyPress", New KeyPressEventArgs(cifre(i)))
+                         Programma.Evento(P.Controllo("txtSUBMENU_XX_" & gruppo & "_0" & (i + 1)), "OnKeyPress", New KeyPressEventArgs(cifre(i)))
                      Next
                  End Sub)
     End Sub
