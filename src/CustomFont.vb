@@ -27,7 +27,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_BOLD.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_BOLD, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_BOLD.Length)
                         My_Font_BOLD.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_BOLD.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_BOLD.Families(0), Size, style)
                 Case FONT_TYPE.FONT_TYPE_HEAVY
@@ -36,7 +35,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_HEAVY.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_HEAVY, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_HEAVY.Length)
                         My_Font_HEAVY.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_HEAVY.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_HEAVY.Families(0), Size, style)
                 Case FONT_TYPE.FONT_TYPE_MEDIUM
@@ -45,7 +43,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_MEDIUM.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_MEDIUM, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_MEDIUM.Length)
                         My_Font_MEDIUM.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_MEDIUM.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_MEDIUM.Families(0), Size, style)
                 Case FONT_TYPE.FONT_TYPE_REGULAR
@@ -54,7 +51,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_REGULAR.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_REGULAR, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_REGULAR.Length)
                         My_Font_REGULAR.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_REGULAR.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_REGULAR.Families(0), Size, style)
                 Case FONT_TYPE.FONT_TYPE_LIGHT
@@ -63,7 +59,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_LIGHT.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_LIGHT, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_LIGHT.Length)
                         My_Font_LIGHT.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_LIGHT.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_LIGHT.Families(0), Size, style)
                 Case FONT_TYPE.FONT_TYPE_EXTRALIGHT
@@ -72,7 +67,6 @@ Module CustomFont
                         Dim pointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.QUANOTIX_MPI_Oswald_EXTRALIGHT.Length)
                         Marshal.Copy(My.Resources.QUANOTIX_MPI_Oswald_EXTRALIGHT, 0, pointer, My.Resources.QUANOTIX_MPI_Oswald_EXTRALIGHT.Length)
                         My_Font_EXTRALIGHT.AddMemoryFont(pointer, My.Resources.QUANOTIX_MPI_Oswald_EXTRALIGHT.Length)
-                        Marshal.FreeCoTaskMem(pointer)
                     End If
                     Return New Font(My_Font_EXTRALIGHT.Families(0), Size, style)
                 Case Else
