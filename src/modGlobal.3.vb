@@ -67,14 +67,18 @@ Partial Module modGlobal
             commSTOPWATCH.Restart()
 
             ' VERSIONE ANTICA 
-            For Each obj As System.Management.ManagementObject In commSEARCH.Get()
-                If obj("PNPDeviceID").ToString.Contains("USB\VID_26BC&PID_000F") Then
-                    commNAME = obj("DeviceID").ToString
-                    ' Continue While leaves the scan at the first match and keeps commNAME.
-                    ' Reaching the line below means no device matched, so the name is cleared.
-                    Continue While
-                End If
-            Next
+            Using risultati As System.Management.ManagementObjectCollection = commSEARCH.Get()
+                For Each obj As System.Management.ManagementObject In risultati
+                    Using obj
+                        If obj("PNPDeviceID").ToString.Contains("USB\VID_26BC&PID_000F") Then
+                            commNAME = obj("DeviceID").ToString
+                            ' Continue While leaves the scan at the first match and keeps commNAME.
+                            ' Reaching the line below means no device matched, so the name is cleared.
+                            Continue While
+                        End If
+                    End Using
+                Next
+            End Using
             commNAME = ""
 
         End While

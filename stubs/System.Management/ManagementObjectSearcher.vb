@@ -1,8 +1,8 @@
 ' Stand-in for the framework's System.Management (WMI) on this machine, where Mono has no WMI.
 ' It keeps only what the program calls: New ManagementObjectSearcher(scope, query), Get(), the
-' enumeration of the result and ManagementObject's default Item(name). It answers the query
-' "SELECT * FROM Win32_SerialPort" with the machine's USB serial ports, read from sysfs, plus
-' the ports named in the environment variable WMI_SERIAL_PORTS
+' enumeration of the result, ManagementObject's default Item(name) and the Dispose of both. It
+' answers the query "SELECT * FROM Win32_SerialPort" with the machine's USB serial ports, read
+' from sysfs, plus the ports named in the environment variable WMI_SERIAL_PORTS
 ' (DEVICEPATH=PNPDEVICEID[;DEVICEPATH=PNPDEVICEID...]), e.g.
 ' /tmp/ttyPANEL=USB\VID_26BC&PID_000F\0001. Each result has DeviceID (the device path,
 ' e.g. /dev/ttyUSB0) and PNPDeviceID (USB\VID_xxxx&PID_xxxx\serial).
@@ -60,7 +60,7 @@ Public Class ManagementObjectSearcher
 End Class
 
 Public Class ManagementObjectCollection
-    Implements IEnumerable
+    Implements IEnumerable, IDisposable
 
     Private Elementi As List(Of ManagementObject)
 
@@ -72,9 +72,13 @@ Public Class ManagementObjectCollection
         Return Elementi.GetEnumerator()
     End Function
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
+
 End Class
 
 Public Class ManagementObject
+    Implements IDisposable
 
     Private Proprieta As New Dictionary(Of String, Object)
 
@@ -88,5 +92,8 @@ Public Class ManagementObject
             Return Proprieta(propertyName)
         End Get
     End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 
 End Class
