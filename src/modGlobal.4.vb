@@ -147,9 +147,6 @@ Partial Module modGlobal
                 Anno = 2018
             End If
             Dim Offset As Double = TimeZone.CurrentTimeZone.GetUtcOffset(DateAdd(DateInterval.DayOfYear, Giorno, New DateTime(Anno, 1, 1))).Hours
-            If Not TimeZone.CurrentTimeZone.IsDaylightSavingTime(DateAdd(DateInterval.DayOfYear, Giorno, New DateTime(Anno, 1, 1))) Then
-                Offset = Offset - 1
-            End If
             OraLocale = OraLocale + Offset
             If OraLocale > 24 Then
                 OraLocale = OraLocale - 24
@@ -158,6 +155,10 @@ Partial Module modGlobal
             End If
             ASTRO_Ora = CInt(Math.Floor(OraLocale))
             ASTRO_Minuto = CInt((OraLocale - ASTRO_Ora) * 60)
+            If ASTRO_Minuto >= 60 Then
+                ASTRO_Minuto = 0
+                ASTRO_Ora = (ASTRO_Ora + 1) Mod 24
+            End If
             ASTRO_Time = ASTRO_Ora * 3600 + ASTRO_Minuto * 60
             Risultato = True
         End If
