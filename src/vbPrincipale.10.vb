@@ -52,9 +52,11 @@ Partial Public Class vbPrincipale
         ' added.
         For X As Integer = 0 To CInt(Val(varSUBMENU_02_01_SECT_02_02.Text)) - 1
             Array.Clear(Codice_RAW, 0, 8)
-            Tmp = Val(varSUBMENU_02_01_SECT_02_01.Text) + X
-            ' Codes above 4294967294 are skipped, since all ones marks a free slot.
-            If Tmp <= 4294967294 Then
+            Dim Valore As Double = Val(varSUBMENU_02_01_SECT_02_01.Text) + X
+            ' Codes below 0 (a pasted minus sign) are skipped, and so are codes above 4294967294,
+            ' since all ones marks a free slot.
+            If Valore >= 0 AndAlso Valore <= 4294967294 Then
+                Tmp = Valore
                 ' 305419896 (&H12345678) is stored as &H78, &H56, &H34, &H12.
                 Codice_RAW(0) = (Tmp And &HFF)
                 Codice_RAW(1) = ((Tmp >> 8) And &HFF)
