@@ -479,8 +479,8 @@ Partial Public Class vbPrincipale
         ' The order matters. The boxes are cleared with the flag raised, then filled from the
         ' service array, then locked.
         INTERFACE_Inizializza_SUBMENU_03_01_SECT_01()
-        ' The boxes are filled without the flag raised, so TextChanged runs and stores each shown
-        ' value back into its code.
+        ' The CU02 to CU06 boxes are filled without the flag raised, so TextChanged runs and
+        ' stores each shown value back into its code.
         INTERFACE_Caricamento_SUBMENU_03_01_SECT_01()
         INTERFACE_Abilitazione_SUBMENU_03_01_SECT_01(False)
 
@@ -557,7 +557,13 @@ Partial Public Class vbPrincipale
         ' &H54321, Hex "54321", shown as "12345".
         Dim ValoreHex() As Char = Hex(dato_App).ToString.ToCharArray
         Array.Reverse(ValoreHex)
-        txtSUBMENU_03_01_SECT_01_01.Text = New String(ValoreHex)
+        ctrlSYSTEM.Set(5, True)
+        If (New String(ValoreHex).Trim("0123456789".ToCharArray) = "") Then
+            txtSUBMENU_03_01_SECT_01_01.Text = New String(ValoreHex)
+        Else
+            txtSUBMENU_03_01_SECT_01_01.Text = ""
+        End If
+        ctrlSYSTEM.Set(5, False)
 
         '- Codice  - "CU02"	4 Bytes	----------------------------------------------------------------------
         dato_App = 0
