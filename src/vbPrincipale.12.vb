@@ -360,8 +360,8 @@ Partial Public Class vbPrincipale
                             If varSUBMENU_03_01_SECT_03_01.SelectedIndex = 0 Then
 
                                 ' Val returns 0 for non-numeric text. A negative start, or one
-                                ' beyond the UInt32 range, raises an OverflowException in this
-                                ' conversion before the range check runs.
+                                ' beyond the range, is skipped before the conversion.
+                                If Val(varSUBMENU_03_01_SECT_03_02.Text) + I < 0 OrElse Val(varSUBMENU_03_01_SECT_03_02.Text) + I > 999999 Then Continue For
                                 CodiceBase = Val(varSUBMENU_03_01_SECT_03_02.Text) + I
 
                                 'Il codice KEY inserito non è nel range 0 .. 999999.
@@ -442,6 +442,7 @@ Partial Public Class vbPrincipale
                                 ' reads as "no RFID". A code of 0 packs to all-zero bytes 0-6.
                                 ' That matches any free slot in INTERFACE_CercaCodiceRAW_DKS, so
                                 ' it is never stored.
+                                If Val(varSUBMENU_03_01_SECT_03_02.Text) + I < 0 OrElse Val(varSUBMENU_03_01_SECT_03_02.Text) + I > 4294967294.0 Then Continue For
                                 CodiceBase = Val(varSUBMENU_03_01_SECT_03_02.Text) + I
 
                                 'Il codice KEY inserito non è nel range 0 .. 4294967294.
@@ -741,6 +742,9 @@ Partial Public Class vbPrincipale
 
                         'Assegna l'indice corrente.
                         whichItem = listSUBMENU_03_01_SECT_02.SelectedIndices(x)
+
+                        'Verifica se l'elemento è quello associato allla vera programmazione.
+                        If listSUBMENU_03_01_SECT_02.Items(whichItem).SubItems(1).Text = "-" Then Continue For
 
                         'Verifica se è stato premuto sulla colonna N°4.
                         If e.X > PORTx_X1 AndAlso e.X < PORTx_X2 Then
