@@ -24,8 +24,8 @@ Partial Public Class vbPrincipale
             ' which must already hold the hit subitem.
             listSUBMENU_03_01_SECT_02_TextEdit.Bounds = grbSUBMENU_03_01_SECT_02.RectangleToClient(listSUBMENU_03_01_SECT_02.RectangleToScreen(listSUBMENU_03_01_SECT_02_Info.SubItem.Bounds))
             listSUBMENU_03_01_SECT_02_TextEdit.Text = listSUBMENU_03_01_SECT_02_Info.SubItem.Text
-            listSUBMENU_03_01_SECT_02_TextEdit.Focus()
             listSUBMENU_03_01_SECT_02_TextEdit.Show()
+            listSUBMENU_03_01_SECT_02_TextEdit.Focus()
             listSUBMENU_03_01_SECT_02_TextEdit.SelectAll()
         End If
 
