@@ -172,17 +172,17 @@ Partial Public Class vbPrincipale
             Dim tmpVC As Byte = SERIALE_DATA_Buffer_RX(15)
             Dim tmpVD As Byte = SERIALE_DATA_Buffer_RX(16)
             Dim tmpVE As Byte = SERIALE_DATA_Buffer_RX(17)
-            ' The result is not checked here. The save below runs with whatever ATM_MEMORIA_Buffer
-            ' holds after the call.
-            RCQ500W00_ParamCONFIG_READ(False)
-            Array.Copy(ATM_MEMORIA_Buffer, 0, AFM_MEMORIA_Buffer, 0, 32)
-            ' Receive offsets 14..17 land one position lower, at config offsets 13..16. For
-            ' example, RX(14) goes to AFM(13).
-            AFM_MEMORIA_Buffer(13) = tmpVB
-            AFM_MEMORIA_Buffer(14) = tmpVC
-            AFM_MEMORIA_Buffer(15) = tmpVD
-            AFM_MEMORIA_Buffer(16) = tmpVE
-            RCQ500W00_ParamCONFIG_SAVE(False)
+            ' The save below runs only if the configuration read succeeded.
+            If RCQ500W00_ParamCONFIG_READ(False) Then
+                Array.Copy(ATM_MEMORIA_Buffer, 0, AFM_MEMORIA_Buffer, 0, 32)
+                ' Receive offsets 14..17 land one position lower, at config offsets 13..16. For
+                ' example, RX(14) goes to AFM(13).
+                AFM_MEMORIA_Buffer(13) = tmpVB
+                AFM_MEMORIA_Buffer(14) = tmpVC
+                AFM_MEMORIA_Buffer(15) = tmpVD
+                AFM_MEMORIA_Buffer(16) = tmpVE
+                RCQ500W00_ParamCONFIG_SAVE(False)
+            End If
         End If
         lblSUBMENU_04_02_SECT_03_02.Cursor = Cursors.WaitCursor
         lblSUBMENU_04_02_SECT_03_02.Refresh()
