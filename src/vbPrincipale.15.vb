@@ -101,6 +101,7 @@ MODIFICA_SUBMENU_05_02:
                 End If
             Else
                 ' VISUALIZZO IL GIORNO SELEZIONATO
+                If (listSUBMENU_05_02_SECT_01.SelectedIndices.Count = 0) Then Exit Sub
                 UTENTE_INIZIALE = listSUBMENU_05_02_SECT_01.SelectedIndices(0)
                 ' VERIFICO LA CONFERMA
                 GIORNO_INIZIALE = 0
@@ -212,6 +213,7 @@ MODIFICA_SUBMENU_05_03:
                 End If
             Else
                 ' VISUALIZZO IL GIORNO SELEZIONATO
+                If (listSUBMENU_05_03_SECT_01.SelectedIndices.Count = 0) Then Exit Sub
                 UTENTE_INIZIALE = listSUBMENU_05_03_SECT_01.SelectedIndices(0)
                 ' VERIFICO LA CONFERMA
                 GIORNO_INIZIALE = 0
