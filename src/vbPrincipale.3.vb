@@ -250,7 +250,12 @@ Partial Public Class vbPrincipale
                 MESSAGE_Type = 2
                 vbMessage.ShowDialog()
                 ' Response 2 declines the import.
-                If (MESSAGE_Response = 2) Then Return False
+                If (MESSAGE_Response = 2) Then
+                    PC_Importa_BinaryReader.Close()
+                    PC_Importa_BinaryReader = Nothing
+                    PC_Importa_Stream.Close()
+                    Return False
+                End If
             End If
             ' Setting the flag together with code 5 makes CICLO_TASK_Upload reset its counters on
             ' its first call.
