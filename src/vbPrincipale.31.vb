@@ -416,8 +416,12 @@ Partial Public Class vbPrincipale
 
         ' -------------------------------------
         ' Canali
-        Call RCQ500W00_Utenti_CANALE_READ(Progress)
-        Call RCQ500W00_Utenti_ASTRO_READ(Progress)
+        If RCQ500W00_Utenti_CANALE_READ(Progress) = False Then
+            Return False
+        End If
+        If RCQ500W00_Utenti_ASTRO_READ(Progress) = False Then
+            Return False
+        End If
 
         Call PROGRESSBAR_Controllo_FINISCI()
 
@@ -433,8 +437,12 @@ Partial Public Class vbPrincipale
 
         ' -------------------------------------
         ' Canali
-        Call RCQ500W00_Utenti_CANALE_WRITE(Progress)
-        Call RCQ500W00_Utenti_ASTRO_WRITE(Progress)
+        If RCQ500W00_Utenti_CANALE_WRITE(Progress) = False Then
+            Return False
+        End If
+        If RCQ500W00_Utenti_ASTRO_WRITE(Progress) = False Then
+            Return False
+        End If
 
         Call PROGRESSBAR_Controllo_FINISCI()
 
