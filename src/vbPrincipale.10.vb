@@ -270,8 +270,8 @@ Partial Public Class vbPrincipale
             ' double-click.
             listSUBMENU_02_01_SECT_01_TextEdit.Bounds = grbSUBMENU_02_01_SECT_01.RectangleToClient(listSUBMENU_02_01_SECT_01.RectangleToScreen(listSUBMENU_02_01_SECT_01_Info.SubItem.Bounds))
             listSUBMENU_02_01_SECT_01_TextEdit.Text = listSUBMENU_02_01_SECT_01_Info.SubItem.Text
-            listSUBMENU_02_01_SECT_01_TextEdit.Focus()
             listSUBMENU_02_01_SECT_01_TextEdit.Show()
+            listSUBMENU_02_01_SECT_01_TextEdit.Focus()
             listSUBMENU_02_01_SECT_01_TextEdit.SelectAll()
         End If
     End Sub
