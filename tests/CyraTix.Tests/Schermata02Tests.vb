@@ -75,6 +75,8 @@ Public Class Schermata02Tests
         Assert.Equal({"S500", "72002", "x", "-", "-", "-", "NUOVI"}, Riga("72002").Skip(1).Take(7))
         ' Codes already in the list are skipped.
         Assert.EndsWith(":1.", Aggiungi("72002", "2", "NUOVI"))
+        ' A run past the top code: 4294967294 is added, the two codes beyond it are skipped.
+        Assert.EndsWith(":1.", Aggiungi("4294967294", "3", ""))
         Annulla()
     End Sub
 
@@ -113,6 +115,7 @@ Public Class Schermata02Tests
         Mouse("OnMouseDoubleClick", "75001", 7, MouseButtons.Left, 2)
         Dim editor As TextBox = F.listSUBMENU_02_01_SECT_01_TextEdit
         Assert.Equal("VECCHIA", P.Leggi(Function() If(editor.Visible, editor.Text, Nothing)))
+        Assert.True(P.Leggi(Function() editor.Focused))
         P.Esegui(Sub()
                      editor.Text = "NUOVA"
                      Programma.Evento(editor, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))

@@ -76,6 +76,8 @@ Public Class Schermata03Tests
         Assert.Equal({"4294967294", "1000"}, P.Leggi(Function() {F.varSUBMENU_03_01_SECT_03_02.Text, F.varSUBMENU_03_01_SECT_03_03.Text}))
         Assert.EndsWith(F.INTERFACE_CaricaStringa(219) & "1.", Aggiungi(1, "4294967294", "1", "", 1, 2))
         Assert.Equal({"RFID", "4294967294", "-", "x", "-", "-"}, Riga("4294967294").Skip(1).Take(6))
+        ' A run past the top code: 4294967293 is added, 4294967294 is there already, the next two are skipped.
+        Assert.EndsWith(F.INTERFACE_CaricaStringa(219) & "1.", Aggiungi(1, "4294967293", "4", "", 1))
         Annulla()
     End Sub
 
@@ -124,6 +126,7 @@ Public Class Schermata03Tests
         P.Esegui(Mouse("OnMouseDoubleClick", "85001", 7, MouseButtons.Left, 2))
         Dim editor As TextBox = F.listSUBMENU_03_01_SECT_02_TextEdit
         Assert.Equal("VECCHIA", P.Leggi(Function() If(editor.Visible, editor.Text, Nothing)))
+        Assert.True(P.Leggi(Function() editor.Focused))
         P.Esegui(Sub()
                      editor.Text = "NUOVA"
                      Programma.Evento(editor, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
@@ -149,6 +152,15 @@ Public Class Schermata03Tests
         Dimentica()
         P.Chiedi(Comando(1), "YES", "NO")
         Assert.Equal({"12345", "", "4294967294"}, Servizio(1, 2, 3))
+        ' CU01 unset on the panel (its three bytes all FF) shows empty and stays unset.
+        Dim nessuno As Byte() = {&HFF, &HFF, &HFF, 0}
+        Clicca(Comando(3))
+        P.Esegui(Sub() CyraTix.RCQ500W00_Utenti_DKS_SERVICE(0) = nessuno.ToArray())
+        Scrivi()
+        Dimentica()
+        P.Chiedi(Comando(1), "YES", "NO")
+        Assert.Equal({""}, Servizio(1))
+        Assert.Equal(nessuno, P.Leggi(Function() CyraTix.RCQ500W00_Utenti_DKS_SERVICE(0)))
     End Sub
 
     <Fact>

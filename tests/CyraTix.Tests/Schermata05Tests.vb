@@ -155,6 +155,10 @@ Public Class Schermata05Tests
         Assert.Matches("^\d\d:\d\d$", P.Leggi(Function() F.lblSUBMENU_05_03_SECT_02_LOCA_01.Text))
         Assert.Matches("^\d\d:\d\d$", P.Leggi(Function() F.lblSUBMENU_05_03_SECT_02_ALBA_01.Text))
         Assert.Equal({2, 2, 1, 1}, P.Leggi(Function() {0, 1}.SelectMany(Function(c) {2, 6}.Select(Function(b) CInt(CyraTix.RCQ500W00_Utenti_ASTRO(c)(100)(b) >> 4 And 3))).ToArray()))
+        ' Day 1 at 45 N 9 E: sunrise at about 07:03 UT, stored in the PC's local time of that day.
+        Dim alba As Integer = P.Leggi(Function() CyraTix.RCQ500W00_Utenti_ASTRO(0)(0)(0) Or CInt(CyraTix.RCQ500W00_Utenti_ASTRO(0)(0)(1)) << 8 Or (CyraTix.RCQ500W00_Utenti_ASTRO(0)(0)(2) And &HF) << 16)
+        Dim attesa As Integer = (7 + TimeZone.CurrentTimeZone.GetUtcOffset(New Date(Now.Year, 1, 2)).Hours) * 3600 + 3 * 60
+        Assert.InRange(alba, attesa - 300, attesa + 300)
         Annulla()
     End Sub
 
@@ -186,6 +190,9 @@ Public Class Schermata05Tests
         Seleziona(scheda, 3)
         Assert.Equal(F.INTERFACE_CaricaStringa(150), Conferma(F.lblSUBMENU_05_COMANDI_02))
         Assert.True(P.Leggi(Function() Piano(scheda, 3).Take(7).All(Function(g) g.SequenceEqual(Evento(0, 1, 0, 1).Concat(Vuoto(28))))))
+        ' No row selected: the copy does nothing.
+        Seleziona(scheda)
+        P.Esegui(Sub() Programma.Clicca(F.lblSUBMENU_05_COMANDI_02))
         Annulla()
     End Sub
 
