@@ -49,17 +49,17 @@ Partial Public Class vbPrincipale
         ' Fewer than four characters in total means the PIN is incomplete, and the terminal is
         ' never contacted.
         If Temp.Length < 4 Then
-            MESSAGE_Testo = INTERFACE_CaricaStringa(281) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = 1
+            MESSAGE_Testo = INTERFACE_CaricaStringa(281) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             BringToFront()
             vbMessage.ShowDialog()
         ElseIf RCQ500W00_Pin_VERIFY(Temp) = False Then
-            MESSAGE_Testo = INTERFACE_CaricaStringa(282) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = 1
+            MESSAGE_Testo = INTERFACE_CaricaStringa(282) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             BringToFront()
             vbMessage.ShowDialog()
 
             INTERFACE_Inizializza_SUBMENU_XX_PINDIS()
         ElseIf RCQ500W00_Pin_SAVE("0000") = False Then
-            MESSAGE_Testo = INTERFACE_CaricaStringa(237) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = 1
+            MESSAGE_Testo = INTERFACE_CaricaStringa(237) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             BringToFront()
             vbMessage.ShowDialog()
 
@@ -69,7 +69,7 @@ Partial Public Class vbPrincipale
             RCQ500W00_PIN_Tentativi = 5
             RCQ500W00_PinTent_SAVE()
 
-            MESSAGE_Testo = INTERFACE_CaricaStringa(291) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = 1
+            MESSAGE_Testo = INTERFACE_CaricaStringa(291) : MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0) : MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             BringToFront()
             vbMessage.ShowDialog()
 

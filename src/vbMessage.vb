@@ -24,19 +24,19 @@ Public Class vbMessage
 
         ' Any type other than 0 to 3 leaves all three buttons as the designer set them, which is
         ' visible.
-        If MESSAGE_Type = 0 Then
+        If MESSAGE_Type = MSG_TYPE.MSG_TYPE_NONE Then
             Me.lblMESSAGE_CMD_YES.Visible = False
             Me.lblMESSAGE_CMD_OK.Visible = False
             Me.lblMESSAGE_CMD_NO.Visible = False
-        ElseIf MESSAGE_Type = 1 Then
+        ElseIf MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY Then
             Me.lblMESSAGE_CMD_YES.Visible = False
             Me.lblMESSAGE_CMD_OK.Visible = True
             Me.lblMESSAGE_CMD_NO.Visible = False
-        ElseIf MESSAGE_Type = 2 Then
+        ElseIf MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO Then
             Me.lblMESSAGE_CMD_YES.Visible = True
             Me.lblMESSAGE_CMD_OK.Visible = False
             Me.lblMESSAGE_CMD_NO.Visible = True
-        ElseIf MESSAGE_Type = 3 Then
+        ElseIf MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNOCANCEL Then
             Me.lblMESSAGE_CMD_YES.Visible = True
             Me.lblMESSAGE_CMD_OK.Visible = True
             Me.lblMESSAGE_CMD_NO.Visible = True
@@ -121,7 +121,7 @@ Public Class vbMessage
     Private Sub lblMESSAGE_CMD_YES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMESSAGE_CMD_YES.Click
 
         ' The response is stored at once, although the close waits for the fade.
-        MESSAGE_Response = 0
+        MESSAGE_Response = MSG_RESP.MSG_RESP_YES
         'CHIUDO IL FORM
         Me.Close()
 
@@ -129,7 +129,7 @@ Public Class vbMessage
 
     Private Sub lblMESSAGE_CMD_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMESSAGE_CMD_OK.Click
 
-        MESSAGE_Response = 1
+        MESSAGE_Response = MSG_RESP.MSG_RESP_OK
         'CHIUDO IL FORM
         Me.Close()
 
@@ -137,7 +137,7 @@ Public Class vbMessage
 
     Private Sub lblMESSAGE_CMD_NO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMESSAGE_CMD_NO.Click
 
-        MESSAGE_Response = 2
+        MESSAGE_Response = MSG_RESP.MSG_RESP_NO
         'CHIUDO IL FORM
         Me.Close()
 

@@ -10,7 +10,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
             varSUBMENU_02_01_SECT_02_01.Select()
             Exit Sub
@@ -21,7 +21,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
             varSUBMENU_02_01_SECT_02_02.Select()
             Exit Sub
@@ -35,7 +35,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
             varSUBMENU_02_01_SECT_02_04.Select()
             Exit Sub
@@ -97,7 +97,7 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-        MESSAGE_Type = 1
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
         vbMessage.ShowDialog()
         INTERFACE_Inizializza_SUBMENU_02_01_SECT_02()
         listSUBMENU_02_01_SECT_01.Refresh()

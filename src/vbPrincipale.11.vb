@@ -27,10 +27,10 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' Response 2 aborts. Any other answer goes ahead.
-                If (Not (MESSAGE_Response = 2)) Then
+                If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
                     ' The cycle timer stays stopped and the panel disabled for the whole device
                     ' exchange. Both are re-enabled only after the closing command.
                     timerCICLO.Enabled = False
@@ -54,11 +54,11 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                    MESSAGE_Type = 2
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                     vbMessage.ShowDialog()
                     ' The event log question is asked only after the user list has been loaded and
                     ' confirmed.
-                    If (Not (MESSAGE_Response = 2)) Then
+                    If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
                         timerCICLO.Enabled = False
                         panelSUBMENU_03.Enabled = False
                         Me.Cursor = Cursors.WaitCursor
@@ -124,9 +124,9 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
-                If (Not (MESSAGE_Response = 2)) Then
+                If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
                     timerCICLO.Enabled = False
                     panelSUBMENU_03.Enabled = False
                     Me.Cursor = Cursors.WaitCursor
@@ -285,9 +285,9 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
-                If (Not (MESSAGE_Response = 2)) Then
+                If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
                     ' ANNULLA restores the backups taken on entering edit mode, then rebuilds the
                     ' panel in its idle roles.
                     pictSUBMENU_03.Enabled = True
@@ -328,12 +328,12 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(296)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(297)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 3
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNOCANCEL
                 vbMessage.ShowDialog()
-                If (Not (MESSAGE_Response = 2)) Then
+                If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
 
                     ' Response 0 (string 296) exports .CRD. Response 1 (string 297) exports .CSV.
-                    If (MESSAGE_Response = 0) Then
+                    If (MESSAGE_Response = MSG_RESP.MSG_RESP_YES) Then
 
                         '- ESPORTA IN FORMATO : ".CRD"
                         If (RCQ500W00_ESPORTA_SelezionaFile_CRD() = True) Then
@@ -396,9 +396,9 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
-                If (Not (MESSAGE_Response = 2)) Then
+                If (Not (MESSAGE_Response = MSG_RESP.MSG_RESP_NO)) Then
 
                     ' Undoes the disable done on entering edit mode.
                     pictSUBMENU_03.Enabled = True

@@ -279,7 +279,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-            MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
 
             varSUBMENU_03_01_SECT_03_01.Select()
@@ -295,7 +295,7 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                 vbMessage.ShowDialog()
 
                 varSUBMENU_03_01_SECT_03_02.Select()
@@ -310,7 +310,7 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                    MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                     vbMessage.ShowDialog()
 
                     varSUBMENU_03_01_SECT_03_03.Select()
@@ -327,7 +327,7 @@ Partial Public Class vbPrincipale
                         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                        MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+                        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                         vbMessage.ShowDialog()
 
                         varSUBMENU_03_01_SECT_03_05.Select()
@@ -525,7 +525,7 @@ Partial Public Class vbPrincipale
                         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                        MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+                        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                         vbMessage.ShowDialog()
 
                         'Resetta l'interfaccia del menù di inserimento / modifica dei codici KEY / RFID.
@@ -710,7 +710,7 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                    MESSAGE_Type = 1 '0-INFO / 1-QUESTION.
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                     vbMessage.ShowDialog()
                     Exit Sub
 

@@ -380,9 +380,9 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
-                If MESSAGE_Response = 2 Then Exit Sub
+                If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
             End If
 
             If RCQ500W00_ESPORTA_SelezionaFile_CSV() Then
@@ -392,10 +392,10 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(251)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(252)
-                    MESSAGE_Type = 2
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                     vbMessage.ShowDialog()
                     ' Answer 2 only clears PC_Esporta_Mode. The export below still runs.
-                    If MESSAGE_Response = 2 Then PC_Esporta_Mode = False
+                    If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then PC_Esporta_Mode = False
                 End If
                 timerCICLO.Enabled = False
                 panelSUBMENU_04.Enabled = False

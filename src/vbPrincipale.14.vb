@@ -280,7 +280,7 @@ Partial Public Class vbPrincipale
                 MESSAGE_Testo = INTERFACE_CaricaStringa(136)
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
                 ' A response of 2 cancels before anything is changed.
-                MESSAGE_Type = 2 : vbMessage.ShowDialog() : If MESSAGE_Response = 2 Then Exit Sub
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO : vbMessage.ShowDialog() : If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
                 ' The cycle timer and the panel stay off for the whole device read, so no timer
                 ' tick or click runs in the middle of it. Both are turned back on at the end in
                 ' reverse order.
@@ -304,7 +304,7 @@ Partial Public Class vbPrincipale
                 'UTENTE (CANCELLA)
                 MESSAGE_Testo = INTERFACE_CaricaStringa(142)
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2 : vbMessage.ShowDialog() : If MESSAGE_Response = 2 Then Exit Sub
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO : vbMessage.ShowDialog() : If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
                 ' 255 is written as the erased value. Each selected user gets 4 QUANOTIX bytes
                 ' plus 8 × 32 = 256 UTENTE bytes set to 255.
                 For Each sel As Integer In listSUBMENU_05_02_SECT_01.SelectedIndices
@@ -339,7 +339,7 @@ Partial Public Class vbPrincipale
                 'CANALE (MODIFICA)
                 MESSAGE_Testo = INTERFACE_CaricaStringa(163)
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2 : vbMessage.ShowDialog() : If MESSAGE_Response = 2 Then Exit Sub
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO : vbMessage.ShowDialog() : If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
                 timerCICLO.Enabled = False : panelSUBMENU_05.Enabled = False
                 Me.Cursor = Cursors.WaitCursor
                 panelSUBMENU_00.BringToFront()
@@ -358,7 +358,7 @@ Partial Public Class vbPrincipale
                 'CANALE (CANCELLA)
                 MESSAGE_Testo = INTERFACE_CaricaStringa(164)
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133) : MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0) : MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2 : vbMessage.ShowDialog() : If MESSAGE_Response = 2 Then Exit Sub
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO : vbMessage.ShowDialog() : If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
                 For Each sel As Integer In listSUBMENU_05_03_SECT_01.SelectedIndices
                     ' Each selected channel clears 366 × 8 ASTRO bytes and 8 × 32 CANALE bytes.
                     For iCNT0 As Integer = 0 To 365

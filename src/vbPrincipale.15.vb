@@ -31,11 +31,11 @@ MODIFICA_SUBMENU_05_02:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-            MESSAGE_Type = 2
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
             ' Any answer other than 2 goes ahead; 2 cancels.
             vbMessage.ShowDialog()
             ' SE DEFINITIVAMENTE SI CANCELLA
-            If (MESSAGE_Response <> 2) Then
+            If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                 ' Timer and panel stay off from before write-enable until after write-disable, so
                 ' neither the timer nor the user can start anything while the device is open for
                 ' writing.
@@ -75,10 +75,10 @@ MODIFICA_SUBMENU_05_02:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' SE DEFINITIVAMENTE SI CONTINUA
-                If (MESSAGE_Response <> 2) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                     ' VISUALIZZO NELLA MEMORIA IL NUMERO UTENTE NEL DB
                     UTENTE_INIZIALE = listSUBMENU_05_02_SECT_01.SelectedIndices(0)
                     ' COPIA DATI DA UTENTE SELEZIONATO ALTRI UTENTI
@@ -121,10 +121,10 @@ MODIFICA_SUBMENU_05_02:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' SE DEFINITIVAMENTE SI CONTINUA
-                If (MESSAGE_Response <> 2) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                     ' ESEGUO LA SOVRASCRITURA
                     For POSIZIONE_GIORNO = 0 To 6
                         ' Only rows 0 to 6 are overwritten; row 7 is never touched by the day
@@ -150,10 +150,10 @@ MODIFICA_SUBMENU_05_03:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-            MESSAGE_Type = 2
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
             vbMessage.ShowDialog()
             ' SE DEFINITIVAMENTE SI CANCELLA
-            If (MESSAGE_Response <> 2) Then
+            If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                 ' This is the same write window as on the users page.
                 timerCICLO.Enabled = False
                 panelSUBMENU_05.Enabled = False
@@ -187,10 +187,10 @@ MODIFICA_SUBMENU_05_03:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' SE DEFINITIVAMENTE SI CONTINUA
-                If (MESSAGE_Response <> 2) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                     ' VISUALIZZO NELLA MEMORIA IL NUMERO UTENTE NEL DB
                     UTENTE_INIZIALE = listSUBMENU_05_03_SECT_01.SelectedIndices(0)
                     ' COPIA DATI DA UTENTE SELEZIONATO ALTRI UTENTI
@@ -232,10 +232,10 @@ MODIFICA_SUBMENU_05_03:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' SE DEFINITIVAMENTE SI CONTINUA
-                If (MESSAGE_Response <> 2) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                     ' ESEGUO LA SOVRASCRITURA
                     For POSIZIONE_GIORNO = 0 To 6
                         ' This is the same day copy as on the users page: rows 0 to 6 only, and
@@ -453,9 +453,9 @@ PROGRAMMA_SUBMENU_05_02:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-            MESSAGE_Type = 2
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
             vbMessage.ShowDialog()
-            If (MESSAGE_Response <> 2) Then
+            If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                 ' INSERISCI IL MODO DI VISUALIZZAZIONE NORMALE
                 ' DISATTIVO LA SELEZIONE MULTIPLA
                 pictSUBMENU_05.Enabled = True
@@ -572,9 +572,9 @@ PROGRAMMA_SUBMENU_05_03:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(00)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-            MESSAGE_Type = 2
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
             vbMessage.ShowDialog()
-            If (MESSAGE_Response <> 2) Then
+            If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
                 ' INSERISCI IL MODO DI VISUALIZZAZIONE NORMALE
                 ' DISATTIVO LA SELEZIONE MULTIPLA
                 pictSUBMENU_05.Enabled = True

@@ -50,10 +50,10 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                    MESSAGE_Type = 2
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                     vbMessage.ShowDialog()
                     ' Any response other than 2 goes ahead with the save.
-                    If MESSAGE_Response <> 2 Then
+                    If MESSAGE_Response <> MSG_RESP.MSG_RESP_NO Then
                         pictSUBMENU_05.Enabled = True
                         timerCICLO.Enabled = False
                         panelSUBMENU_05.Enabled = False
@@ -105,9 +105,9 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                    MESSAGE_Type = 2
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                     vbMessage.ShowDialog()
-                    If MESSAGE_Response <> 2 Then
+                    If MESSAGE_Response <> MSG_RESP.MSG_RESP_NO Then
                         pictSUBMENU_05.Enabled = True
                         timerCICLO.Enabled = False
                         panelSUBMENU_05.Enabled = False

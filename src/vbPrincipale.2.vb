@@ -556,7 +556,7 @@ L0:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-                MESSAGE_Type = 1
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
                 Me.BringToFront()
                 vbMessage.ShowDialog()
 
@@ -588,11 +588,11 @@ L0:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Me.BringToFront()
                 vbMessage.ShowDialog()
 
-                If (MESSAGE_Response = 2) Then
+                If (MESSAGE_Response = MSG_RESP.MSG_RESP_NO) Then
 
                     ctrlCICLO.Set(0, True)  'Forza Caricamento CICLO_TASK al lancio
                     CICLO_Task_CODE = 3  'A CHE SERVE ESPORTARE UN PROGRAMMA VUOTO?
@@ -615,11 +615,11 @@ L0:
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Me.BringToFront()
                 vbMessage.ShowDialog()
 
-                If (MESSAGE_Response = 2) Then
+                If (MESSAGE_Response = MSG_RESP.MSG_RESP_NO) Then
 
                     INTERFACE_Inizializza_GENERALE()
                     lblINFO_Status.ForeColor = Color.Red
@@ -659,14 +659,14 @@ L0:
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
 
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         Me.BringToFront()
 
         vbMessage.ShowDialog()
 
         ' Response 2 means the user declined. The receiver is told with command 175, argument 100,
         ' and the cycle is sent to PAIR.
-        If (MESSAGE_Response = 2) Then
+        If (MESSAGE_Response = MSG_RESP.MSG_RESP_NO) Then
             RCQ500W00_SendCommand(95, 175, 100, 100)
             Return False 'ANNULLATO
         Else
@@ -715,12 +715,12 @@ L0:
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
 
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         Me.BringToFront()
 
         vbMessage.ShowDialog()
 
-        If (MESSAGE_Response = 2) Then
+        If (MESSAGE_Response = MSG_RESP.MSG_RESP_NO) Then
             RCQ500W00_SendCommand(95, 175, 100, 100)
             Return False 'ANNULLATO
         Else

@@ -493,11 +493,11 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
 
         ' Any answer other than 2 goes on with the factory reset.
-        If MESSAGE_Response <> 2 Then
+        If MESSAGE_Response <> MSG_RESP.MSG_RESP_NO Then
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
 

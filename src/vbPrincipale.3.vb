@@ -101,7 +101,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  'OK
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             Me.BringToFront()
             vbMessage.ShowDialog()
             ' On failure the partial export is deleted, so FileToDownload is only overwritten by a
@@ -115,7 +115,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  'OK
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             Me.BringToFront()
             vbMessage.ShowDialog()
             If System.IO.File.Exists(DirectoryLavoro + "\EXPORT.tmp") Then
@@ -138,9 +138,9 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)   'NO
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(000)   '""
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)   'SI
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
-        If MESSAGE_Response = 0 Then
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_YES Then
             ' The start command is sent only for response 0. Any other answer leaves the panel
             ' untouched.
             RCQ500W00_SendCommand(95, 175, 98, 100)
@@ -247,10 +247,10 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)   'NO
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(000)   '""
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)   'SI
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 vbMessage.ShowDialog()
                 ' Response 2 declines the import.
-                If (MESSAGE_Response = 2) Then
+                If (MESSAGE_Response = MSG_RESP.MSG_RESP_NO) Then
                     PC_Importa_BinaryReader.Close()
                     PC_Importa_BinaryReader = Nothing
                     PC_Importa_Stream.Close()
@@ -275,7 +275,7 @@ DISCARD_CONFIGFILE:
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  'OK
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-        MESSAGE_Type = 1
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
         vbMessage.ShowDialog()
         Return False
     End Function
@@ -345,7 +345,7 @@ DISCARD_CONFIGFILE:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  'OK
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
         End If
         If Esito = True Then
@@ -356,7 +356,7 @@ DISCARD_CONFIGFILE:
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  '"OK"
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             vbMessage.ShowDialog()
         End If
         ' Ritorna al menù principale
@@ -471,7 +471,7 @@ DISCARD_CONFIGFILE:
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(000)  '""
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)  'OK
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(000)  '""
-        MESSAGE_Type = 1
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
         vbMessage.ShowDialog()
     End Sub
 

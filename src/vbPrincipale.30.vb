@@ -35,7 +35,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     ' ShowDialog is modal, so the Exit Sub below runs only after the user closes the message.
     vbMessage.ShowDialog()
@@ -52,7 +52,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     INTERFACE_Inizializza_SUBMENU_XX_PINMOD()
@@ -66,7 +66,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     Exit Sub
@@ -78,7 +78,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     INTERFACE_Inizializza_SUBMENU_XX_PINMOD()
@@ -95,7 +95,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     INTERFACE_Inizializza_SUBMENU_XX_PINMOD()
@@ -107,7 +107,7 @@ Private Sub lblSUBMENU_XX_PINMOD_CMD_02_Click(sender As Object, e As EventArgs) 
   MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
   MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
   MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-  MESSAGE_Type = 1      'Standard - 3 comandi 
+  MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
   Me.BringToFront()
   vbMessage.ShowDialog()
 
@@ -359,7 +359,7 @@ Private Sub lblSUBMENU_XX_PINENA_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     Exit Sub
@@ -371,7 +371,7 @@ Private Sub lblSUBMENU_XX_PINENA_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     Exit Sub
@@ -383,7 +383,7 @@ Private Sub lblSUBMENU_XX_PINENA_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     INTERFACE_Inizializza_SUBMENU_XX_PINENA()
@@ -399,7 +399,7 @@ Private Sub lblSUBMENU_XX_PINENA_CMD_02_Click(sender As Object, e As EventArgs) 
     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-    MESSAGE_Type = 1      'Standard - 3 comandi 
+    MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
     Me.BringToFront()
     vbMessage.ShowDialog()
     INTERFACE_Inizializza_SUBMENU_XX_PINENA()
@@ -415,7 +415,7 @@ Private Sub lblSUBMENU_XX_PINENA_CMD_02_Click(sender As Object, e As EventArgs) 
   MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)  '"" 
   MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135) '"CONTINUA" 
   MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)  '"" 
-  MESSAGE_Type = 1      'Standard - 3 comandi 
+  MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY      'Standard - 3 comandi 
   Me.BringToFront()
   vbMessage.ShowDialog()
 

@@ -91,10 +91,10 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
         ' A response of 2 aborts before the dialog opens.
-        If MESSAGE_Response = 2 Then Return False
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Return False
         windowESPORTA.Title = INTERFACE_CaricaStringa(229)
         windowESPORTA.DefaultExt = "crd"
         windowESPORTA.Filter = "File Quanotix Export |*.crd"
@@ -118,9 +118,9 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
-        If MESSAGE_Response = 2 Then Return False
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Return False
         windowESPORTA.Title = INTERFACE_CaricaStringa(229)
         windowESPORTA.DefaultExt = "csv"
         windowESPORTA.Filter = "File CSV |*.csv"

@@ -395,7 +395,7 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-        MESSAGE_Type = 1
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
         vbMessage.ShowDialog()
         '
         Return True
@@ -460,10 +460,10 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
         ' A MESSAGE_Response of 2 ends here without showing the file dialog.
-        If MESSAGE_Response = 2 Then
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then
             Return False
         End If
         '
@@ -529,7 +529,7 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-        MESSAGE_Type = 1
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
         vbMessage.ShowDialog()
         '
         Return True

@@ -582,9 +582,9 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
-        If MESSAGE_Response = 2 Then Exit Sub
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
 
         If RCQ500W00_SendCommand(&H5F, &HAF, &H61, 100) = True Then
             lblSUBMENU_01_04_SECT_02_01.ForeColor = Color.FromArgb(238, 118, 22)
@@ -643,9 +643,9 @@ Partial Public Class vbPrincipale
         MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
         MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
         MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-        MESSAGE_Type = 2
+        MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
         vbMessage.ShowDialog()
-        If MESSAGE_Response = 2 Then Exit Sub
+        If MESSAGE_Response = MSG_RESP.MSG_RESP_NO Then Exit Sub
 
         'carto tappo
         Me.Cursor = Cursors.WaitCursor
@@ -674,7 +674,7 @@ Partial Public Class vbPrincipale
             MESSAGE_Comando_01 = INTERFACE_CaricaStringa(0)
             MESSAGE_Comando_02 = INTERFACE_CaricaStringa(135)
             MESSAGE_Comando_03 = INTERFACE_CaricaStringa(0)
-            MESSAGE_Type = 1
+            MESSAGE_Type = MSG_TYPE.MSG_TYPE_OKONLY
             ' The form is brought to the front before the modal dialog opens.
             Me.BringToFront()
             vbMessage.ShowDialog()

@@ -61,11 +61,11 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Call vbMessage.ShowDialog()
 
                 'Controllo se l'utente ha selezionato il bottone "Annulla".
-                If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                     'Disabilito la gestione del seriale.
                     timerCICLO.Enabled = False
@@ -101,11 +101,11 @@ Partial Public Class vbPrincipale
                     MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                     MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                     MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                    MESSAGE_Type = 2
+                    MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                     Call vbMessage.ShowDialog()
 
                     'Controllo se l'utente ha selezionato il bottone "Annulla".
-                    If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                    If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                         'Disabilito la gestione del seriale.
                         timerCICLO.Enabled = False
@@ -177,11 +177,11 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Call vbMessage.ShowDialog()
 
                 'Controllo se l'utente ha selezionato il bottone "Annulla".
-                If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                     'Disabilito la gestione del seriale.
                     timerCICLO.Enabled = False
@@ -381,11 +381,11 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Call vbMessage.ShowDialog()
 
                 'Controllo se l'utente ha selezionato il bottone "Annulla".
-                If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                     'Abilito il bottone principale.
                     pictSUBMENU_02.Enabled = True
@@ -427,14 +427,14 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(296)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(297)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 3
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNOCANCEL
                 Call vbMessage.ShowDialog()
 
                 'Controllo se l'utente ha selezionato il bottone "Annulla".
-                If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                     'Controllo quanto selezionato.
-                    If (MESSAGE_Response = System.Windows.Forms.DialogResult.None) Then
+                    If (MESSAGE_Response = MSG_RESP.MSG_RESP_YES) Then
 
                         'Controllo la scelta dell'operatore che deve inserire il file in cui esportare i codici telecomando....
                         If (RCQ500W00_ESPORTA_SelezionaFile_CRD()) Then
@@ -513,11 +513,11 @@ Partial Public Class vbPrincipale
                 MESSAGE_Comando_01 = INTERFACE_CaricaStringa(133)
                 MESSAGE_Comando_02 = INTERFACE_CaricaStringa(0)
                 MESSAGE_Comando_03 = INTERFACE_CaricaStringa(134)
-                MESSAGE_Type = 2
+                MESSAGE_Type = MSG_TYPE.MSG_TYPE_YESNO
                 Call vbMessage.ShowDialog()
 
                 'Controllo se l'utente ha selezionato il bottone "Annulla".
-                If (MESSAGE_Response <> System.Windows.Forms.DialogResult.Cancel) Then
+                If (MESSAGE_Response <> MSG_RESP.MSG_RESP_NO) Then
 
                     'Abilito il bottone principale.
                     pictSUBMENU_02.Enabled = True
