@@ -51,25 +51,25 @@ Partial Public Class vbPrincipale
         ' Unmatched cultures use English, index 1.
         If (ActiveCulture.Name.Contains("it")) Then
             pictFLAG_ITA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_ITA_100
-            STRING_Lingua_CONFIG = 0
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_ITA
         ElseIf (ActiveCulture.Name.Contains("en")) Then
             pictFLAG_ENG.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_ENG_100
-            STRING_Lingua_CONFIG = 1
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_ENG
         ElseIf (ActiveCulture.Name.Contains("fr")) Then
             pictFLAG_FRA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_FRA_100
-            STRING_Lingua_CONFIG = 2
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_FRA
         ElseIf (ActiveCulture.Name.Contains("de")) Then
             pictFLAG_DEU.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_DEU_100
-            STRING_Lingua_CONFIG = 3
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_DEU
         ElseIf (ActiveCulture.Name.Contains("es")) Then
             pictFLAG_SPA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_SPA_100
-            STRING_Lingua_CONFIG = 4
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_SPA
         ElseIf (ActiveCulture.Name.Contains("nl")) Then
             pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_100
-            STRING_Lingua_CONFIG = 5
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_OLA
         Else
             pictFLAG_ENG.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_ENG_100
-            STRING_Lingua_CONFIG = 1
+            STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_ENG
         End If
 
         AddHandler listSUBMENU_02_01_SECT_01_TextEdit.LostFocus, AddressOf listSUBMENU_02_01_SECT_01_TextEdit_LostFocus

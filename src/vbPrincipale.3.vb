@@ -488,7 +488,7 @@ DISCARD_CONFIGFILE:
         pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_60
         ' pictFLAG_ITA, ENG, FRA and DEU set 0 to 3. The clicked flag gets the _100 image and the
         ' others _60.
-        STRING_Lingua_CONFIG = 000
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_ITA
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 
@@ -499,7 +499,7 @@ DISCARD_CONFIGFILE:
         pictFLAG_DEU.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_DEU_60
         pictFLAG_SPA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_SPA_60
         pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_60
-        STRING_Lingua_CONFIG = 001
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_ENG
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 
@@ -510,7 +510,7 @@ DISCARD_CONFIGFILE:
         pictFLAG_DEU.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_DEU_60
         pictFLAG_SPA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_SPA_60
         pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_60
-        STRING_Lingua_CONFIG = 002
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_FRA
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 
@@ -521,7 +521,7 @@ DISCARD_CONFIGFILE:
         pictFLAG_DEU.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_DEU_100
         pictFLAG_SPA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_SPA_60
         pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_60
-        STRING_Lingua_CONFIG = 003
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_DEU
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 

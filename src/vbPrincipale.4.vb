@@ -22,7 +22,7 @@ Partial Public Class vbPrincipale
 
         ' 4 is the code stored for Spanish. It is set before the refresh so the texts are rebuilt
         ' in the new language.
-        STRING_Lingua_CONFIG = 4
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_SPA
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 
@@ -35,7 +35,7 @@ Partial Public Class vbPrincipale
         pictFLAG_OLA.BackgroundImage = My.Resources.QUANOTIX_MPI_Flag_OLA_100
 
         ' 5 is the code stored for Dutch, set before the refresh for the same reason.
-        STRING_Lingua_CONFIG = 5
+        STRING_Lingua_CONFIG = LANG_CODE.LANG_CODE_OLA
         INTERFACE_Aggiorna_Stringhe()
     End Sub
 
