@@ -263,7 +263,7 @@ Partial Public Class vbPrincipale
         If (X_Coord >= PAL_L) And (X_Coord <= PAL_R) Then
             listSUBMENU_02_01_SECT_01_TextEdit.BorderStyle = BorderStyle.FixedSingle
             listSUBMENU_02_01_SECT_01_TextEdit.Font = New System.Drawing.Font("Calibri", 9, System.Drawing.FontStyle.Bold)
-            listSUBMENU_02_01_SECT_01_TextEdit.ForeColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(118, Byte), Integer), CType(CType(22, Byte), Integer))
+            listSUBMENU_02_01_SECT_01_TextEdit.ForeColor = System.Drawing.Color.FromArgb(238, 118, 22)
             ' 16 matches the size of the stored description.
             listSUBMENU_02_01_SECT_01_TextEdit.MaxLength = 16
             ' The editor is placed over the subitem found by the hit test of the same
