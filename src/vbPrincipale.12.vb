@@ -356,12 +356,14 @@ Partial Public Class vbPrincipale
                         'Scorre tutti i codici da inserire.
                         For I = 0 To (QtaCodici - 1)
 
+                            ' Val returns 0 for non-numeric text. A negative code (a pasted minus
+                            ' sign), or one beyond the UInt32 range, is skipped before either type
+                            ' converts it into CodiceBase.
+                            If Val(varSUBMENU_03_01_SECT_03_02.Text) + I < 0 OrElse Val(varSUBMENU_03_01_SECT_03_02.Text) + I > UInt32.MaxValue Then Continue For
+
                             'Se il codice KEY da inserire è di tipo AZCOM.
                             If varSUBMENU_03_01_SECT_03_01.SelectedIndex = 0 Then
 
-                                ' Val returns 0 for non-numeric text. A negative start, or one
-                                ' beyond the range, is skipped before the conversion.
-                                If Val(varSUBMENU_03_01_SECT_03_02.Text) + I < 0 OrElse Val(varSUBMENU_03_01_SECT_03_02.Text) + I > 999999 Then Continue For
                                 CodiceBase = Val(varSUBMENU_03_01_SECT_03_02.Text) + I
 
                                 'Il codice KEY inserito non è nel range 0 .. 999999.
@@ -442,7 +444,6 @@ Partial Public Class vbPrincipale
                                 ' reads as "no RFID". A code of 0 packs to all-zero bytes 0-6.
                                 ' That matches any free slot in INTERFACE_CercaCodiceRAW_DKS, so
                                 ' it is never stored.
-                                If Val(varSUBMENU_03_01_SECT_03_02.Text) + I < 0 OrElse Val(varSUBMENU_03_01_SECT_03_02.Text) + I > 4294967294.0 Then Continue For
                                 CodiceBase = Val(varSUBMENU_03_01_SECT_03_02.Text) + I
 
                                 'Il codice KEY inserito non è nel range 0 .. 4294967294.
